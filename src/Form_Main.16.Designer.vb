@@ -1,0 +1,53 @@
+Partial Class Form_Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel63 As System.Windows.Forms.Panel
+    Friend WithEvents rdiTenkenAreaNotAutoAjust As System.Windows.Forms.RadioButton
+    Friend WithEvents rdiTenkenAreaAutoAjust As System.Windows.Forms.RadioButton
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripMenuItem20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuToolCalc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnlSinryoDay As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents lblSinryoHODayS As System.Windows.Forms.Label
+    Friend WithEvents lblSinryoK2DayS As System.Windows.Forms.Label
+    Friend WithEvents lblSinryoK1DayS As System.Windows.Forms.Label
+    Friend WithEvents pnlTSNyuinInfo As System.Windows.Forms.Panel
+    Friend WithEvents lblSNyuinDate As System.Windows.Forms.Label
+    Friend WithEvents ToolStripMenuItem21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuFindMaster As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel66 As System.Windows.Forms.Panel
+    Friend WithEvents Panel67 As System.Windows.Forms.Panel
+    Friend WithEvents btnCalc As System.Windows.Forms.Button
+    Friend WithEvents chkTenken As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolStripMenuItem22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuEditTenken As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnDPCCoding As System.Windows.Forms.ToolStripButton
+    Friend WithEvents mnuDPCCoding As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuSindangun As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuSindangunBunruiNo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuSindangunBunruiKubun As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuSindangunSyobyoCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuSindangunSyobyoICDCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuSindangunSubSyobyoCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuSindangunSubSyobyoICDCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuDPCKiso As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuDPCKisoCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFileUnCheckList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmnuTSyobyoCopyAllSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuTekiyoCopyAllSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmnuSyobyoCopyAllSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFileFilterListBatchSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuFindSearch As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem27 As System.Windows.Forms.ToolStripSeparator
+End Class

@@ -1,0 +1,56 @@
+Partial Class Form_RezeptFilter
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmbRyoHantei1 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtSouRyo1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents btnRegist1 As System.Windows.Forms.Button
+    Friend WithEvents lsvJyokenList1 As System.Windows.Forms.ListView
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents btnAllDelete1 As System.Windows.Forms.Button
+    Friend WithEvents btnSelectDelete1 As System.Windows.Forms.Button
+    Friend WithEvents btnAllDelete2 As System.Windows.Forms.Button
+    Friend WithEvents btnSelectDelete2 As System.Windows.Forms.Button
+    Friend WithEvents lsvJyokenList2 As System.Windows.Forms.ListView
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox15 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnRegist2 As System.Windows.Forms.Button
+    Friend WithEvents cmbRyoHantei2 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtSouRyo2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents txtSuu2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents txtRyo2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents lblItemName2 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox16 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblNavi2 As System.Windows.Forms.Label
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents chkUnMatch2 As System.Windows.Forms.CheckBox
+    Friend WithEvents rdiOr2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdiAnd2 As System.Windows.Forms.RadioButton
+    Friend WithEvents btnAllDelete3 As System.Windows.Forms.Button
+    Friend WithEvents btnSelectDelete3 As System.Windows.Forms.Button
+    Friend WithEvents lsvJyokenList3 As System.Windows.Forms.ListView
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox17 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnRegist3 As System.Windows.Forms.Button
+    Friend WithEvents cmbRyoHantei3 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtSouRyo3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents txtSuu3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents txtRyo3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents lblItemName3 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox18 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblNavi3 As System.Windows.Forms.Label
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents chkUnMatch3 As System.Windows.Forms.CheckBox
+    Friend WithEvents rdiOr3 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdiAnd3 As System.Windows.Forms.RadioButton
+    Friend WithEvents btnAllDelete4 As System.Windows.Forms.Button
+    Friend WithEvents btnSelectDelete4 As System.Windows.Forms.Button
+End Class

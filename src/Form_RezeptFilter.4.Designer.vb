@@ -1,0 +1,74 @@
+Partial Class Form_RezeptFilter
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnSetSaveAdminFolder As System.Windows.Forms.Button
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents btnClearInput As System.Windows.Forms.Button
+
+    Friend WithEvents GroupBox24 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmnuList As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuListCodeCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuListContentsCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents cmbFilterTanni As System.Windows.Forms.ComboBox
+    Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage8 As System.Windows.Forms.TabPage
+    Friend WithEvents grpTenkenKekka As System.Windows.Forms.GroupBox
+    Friend WithEvents rdiTenkenKekkaNo As System.Windows.Forms.RadioButton
+    Friend WithEvents rdiTenkenKekka As System.Windows.Forms.RadioButton
+    Friend WithEvents rdiTenkenKekkaNasi As System.Windows.Forms.RadioButton
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox27 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkDPCNyuinKubun3 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDPCNyuinKubun2 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDPCNyuinKubun1 As System.Windows.Forms.CheckBox
+    Friend WithEvents TabPage9 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox28 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkHyojyunHutan1 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkHyojyunHutan4 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkHyojyunHutan3 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkHyojyunHutan2 As System.Windows.Forms.CheckBox
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox29 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox26 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbNyuGai As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnKaAllRelease As System.Windows.Forms.Button
+    Friend WithEvents btnKaAllSelect As System.Windows.Forms.Button
+    Friend WithEvents clbKa As System.Windows.Forms.CheckedListBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbSyahoKokuho As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents clbTokki As System.Windows.Forms.CheckedListBox
+    Friend WithEvents clbJiyuu As System.Windows.Forms.CheckedListBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents btnKa2AllRelease As System.Windows.Forms.Button
+    Friend WithEvents btnKa2AllSelect As System.Windows.Forms.Button
+    Friend WithEvents clbKa2 As System.Windows.Forms.CheckedListBox
+    Friend WithEvents GroupBox23 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkEditKarteID As System.Windows.Forms.CheckBox
+    Friend WithEvents txtKarteIDEd As System.Windows.Forms.TextBox
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents txtKarteIDSt As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtOldEd As System.Windows.Forms.TextBox
+    Friend WithEvents txtOldSt As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkFemale As System.Windows.Forms.CheckBox
+    Friend WithEvents chkMale As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkMisyu As System.Windows.Forms.CheckBox
+    Friend WithEvents chkTaisyoku As System.Windows.Forms.CheckBox
+    Friend WithEvents chkKourei As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRoujin As System.Windows.Forms.CheckBox
+    Friend WithEvents rdiKa2All As System.Windows.Forms.RadioButton
+    Friend WithEvents rdiKa2Main As System.Windows.Forms.RadioButton
+
+End Class
