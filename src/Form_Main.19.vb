@@ -95,11 +95,11 @@ Partial Public Class Form_Main
                 '   １行分
                 If ListArr(13 + nSeq) <> "" Then
                     If strReceiptList(nReceiptGyosu) = "" Then
-                        strReceiptList(nReceiptGyosu) = SpaceStr(VB.CStr(nSeq + 1), 2, 0)
+                        strReceiptList(nReceiptGyosu) = SpaceStr(CStr(nSeq + 1), 2, 0)
                     Else
-                        strReceiptList(nReceiptGyosu) = strReceiptList(nReceiptGyosu) + "・" + SpaceStr(VB.CStr(nSeq + 1), 2, 0)
+                        strReceiptList(nReceiptGyosu) = strReceiptList(nReceiptGyosu) + "・" + SpaceStr(CStr(nSeq + 1), 2, 0)
                     End If
-                    strReceiptList(nReceiptGyosu) = strReceiptList(nReceiptGyosu) + "(" + SpaceStr(VB.CStr(CInt(ListArr(13 + nSeq))), 2, 0) + ")"
+                    strReceiptList(nReceiptGyosu) = strReceiptList(nReceiptGyosu) + "(" + SpaceStr(CStr(CInt(ListArr(13 + nSeq))), 2, 0) + ")"
                 End If
 
                 '   改行するかチェック
@@ -146,7 +146,7 @@ Partial Public Class Form_Main
                 If ListArr(4) <> "" Then
                     ' Field 10 set to "1" adds field 4 as full-width digits and master field 3
                     ' after the name.
-                    strName = MstSData(nMstRec, 1) + "　" + StrConv(VB.CStr(CInt(ListArr(4))), VbStrConv.Wide) + MstSData(nMstRec, 3)
+                    strName = MstSData(nMstRec, 1) + "　" + StrConv(CStr(CInt(ListArr(4))), VbStrConv.Wide) + MstSData(nMstRec, 3)
                 Else
                     strName = MstSData(nMstRec, 1)
                 End If
@@ -167,7 +167,7 @@ Partial Public Class Form_Main
                 If ListArr(4) <> "" Then
                     ' The leading "？" is what the checks after the row is added look for to colour
                     ' the row pink and log a code error, so unknown-code names must keep it.
-                    strName = "？（" + ListArr(3) + "）" + StrConv(VB.CStr(CInt(ListArr(4))), VbStrConv.Wide) + "？"
+                    strName = "？（" + ListArr(3) + "）" + StrConv(CStr(CInt(ListArr(4))), VbStrConv.Wide) + "？"
                 Else
                     strName = "？（" + ListArr(3) + "）"
                 End If
@@ -246,12 +246,12 @@ Partial Public Class Form_Main
             '   数量×回数
 
             If ListArr(5) <> "" And ListArr(6) <> "" Then
-                lvItemData.SubItems.Add(SpaceStr(VB.CStr(CInt(ListArr(5))), 7, 0, False) + "×" + SpaceStr(VB.CStr(CInt(ListArr(6))), 4, 0, False))
+                lvItemData.SubItems.Add(SpaceStr(CStr(CInt(ListArr(5))), 7, 0, False) + "×" + SpaceStr(CStr(CInt(ListArr(6))), 4, 0, False))
             Else
                 ' When quantity or count is blank, "×count" is still shown if the next record
                 ' starts a new field 1, which needs a record at RecNo + 1.
                 If Strings.Split(Strings.Replace(RezeptData(RecNo + 1), """", ""), ",")(1) <> "" And ListArr(6) <> "" Then
-                    lvItemData.SubItems.Add("×" + SpaceStr(VB.CStr(CInt(ListArr(6))), 4, 0, False))
+                    lvItemData.SubItems.Add("×" + SpaceStr(CStr(CInt(ListArr(6))), 4, 0, False))
                 Else
                     lvItemData.SubItems.Add("")
                 End If
@@ -287,10 +287,10 @@ Partial Public Class Form_Main
                 lvItemData.SubItems.Add(strName)        '   摘要内容
                 '   数量×回数
                 If ListArr(5) <> "" And ListArr(6) <> "" Then
-                    lvItemData.SubItems.Add(SpaceStr(VB.CStr(CInt(ListArr(5))), 7, 0, False) + "×" + SpaceStr(VB.CStr(CInt(ListArr(6))), 4, 0, False))
+                    lvItemData.SubItems.Add(SpaceStr(CStr(CInt(ListArr(5))), 7, 0, False) + "×" + SpaceStr(CStr(CInt(ListArr(6))), 4, 0, False))
                 Else
                     If Strings.Split(Strings.Replace(RezeptData(RecNo + 1), """", ""), ",")(1) <> "" And ListArr(6) <> "" Then
-                        lvItemData.SubItems.Add("×" + SpaceStr(VB.CStr(CInt(ListArr(6))), 4, 0, False))
+                        lvItemData.SubItems.Add("×" + SpaceStr(CStr(CInt(ListArr(6))), 4, 0, False))
                     Else
                         lvItemData.SubItems.Add("")
                     End If

@@ -405,4 +405,7 @@ Partial Public Class Form_Main
         End Try
     End Sub
 
+    Private Sub FilterFileRead(ByVal FilePath As String)
+    End Sub
+
 End Class

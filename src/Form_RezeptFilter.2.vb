@@ -416,4 +416,7 @@ Partial Public Class Form_RezeptFilter
 
     End Sub
 
+    Private Sub FilterContentsSet()
+    End Sub
+
 End Class

@@ -387,4 +387,19 @@ Partial Public Class Form_RezeptFilter
 
 #End Region
 
+    Private Sub JyokenNavi1()
+    End Sub
+
+    Private Sub JyokenNavi2()
+    End Sub
+
+    Private Sub JyokenNavi3()
+    End Sub
+
+    Private Sub JyokenNavi4()
+    End Sub
+
+    Private Sub JyokenNavi5()
+    End Sub
+
 End Class

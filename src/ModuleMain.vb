@@ -487,6 +487,13 @@ Module ModuleMain
     Public N9035Ten As Object
     Public N9035Day As Object
     Public N970SKijyun As Integer
+    Public Enum RekiKijyun
+        FOOD_K
+        FOOD_A
+        FOOD_B
+        FOOD_C
+        FOOD_D
+    End Enum
     Public N970A1Yen As Integer
     Public N970A1Kai As Integer
     Public N970A2Yen As Integer

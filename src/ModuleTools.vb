@@ -139,7 +139,7 @@ Module ModuleTools
     '*        :       ＝1 "0005      "
     '*        : となる
     '**************************************************************************
-    Public Function SpaceStr(ByVal i As String, ByVal Keta As Integer, ByVal LR As Integer, ByVal ZEROSpc As Boolean) As String
+    Public Function SpaceStr(ByVal i As String, ByVal Keta As Integer, Optional ByVal LR As Integer = 0, Optional ByVal ZEROSpc As Boolean = False) As String
 
         '合成項目のオプションでゼロ←→スペース指定
         If ZEROSpc And i = "0" Then
@@ -171,7 +171,7 @@ Module ModuleTools
     '*        :       ＝1 "0005000000"
     '*        : となる
     '**************************************************************************
-    Public Function ZeroStr(ByVal i As String, ByVal Keta As Integer, ByVal LR As Integer) As String
+    Public Function ZeroStr(ByVal i As String, ByVal Keta As Integer, Optional ByVal LR As Integer = 0) As String
 
         ' Pads only and never truncates, e.g. ZeroStr("7", 2, 0) gives "07".
         If Len(i) < Keta Then

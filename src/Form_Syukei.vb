@@ -1,0 +1,3 @@
+Public Class Form_Syukei
+    Inherits System.Windows.Forms.Form
+End Class
