@@ -1,0 +1,45 @@
+Imports ERezept2
+
+''' <summary>
+''' J24 master code finder (Form_CodeFinder).
+''' </summary>
+Public Class FindTests
+
+    Private Function Found(ByVal f As Form_CodeFinder, ByVal master As Integer, ByVal text As String) As String()
+        f.cmbMaster.SelectedIndex = master
+        f.txtFind.Text = text
+        CallPrivate(f, "btnFind_Click", f.btnFind, EventArgs.Empty)
+        Dim codes(f.lsvCode.Items.Count - 1) As String
+        For i As Integer = 0 To f.lsvCode.Items.Count - 1
+            codes(i) = f.lsvCode.Items(i).Text
+        Next
+        Return codes
+    End Function
+
+    <Fact>
+    Public Sub CodeFinderMatchesCodeStartNameAndKanaInTheChosenMaster()
+        ModuleMain.MstSData = New String(,) {{"111000110", "初診料", "ｼｮｼﾝﾘｮｳ"}, {"112007410", "再診料", "ｻｲｼﾝﾘｮｳ"}, {"120000710", "外来管理加算", "ｶﾞｲﾗｲｶﾝﾘｶｻﾝ"}}
+        ModuleMain.MstYData = New String(,) {{"610000001", "テスト錠１０ｍｇ", "ﾃｽﾄｼﾞｮｳ"}}
+        Dim f As New Form_CodeFinder
+        CallPrivate(f, "Form_CodeFinder_Load", f, EventArgs.Empty)
+
+        Assert.Equal({"111000110", "112007410"}, Found(f, 0, "11"))      ' code start only, not "120000710"
+        Assert.Equal({"112007410"}, Found(f, 0, "１１２"))               ' full-width digits
+        Assert.Equal({"111000110", "112007410"}, Found(f, 0, "診料"))     ' name part
+        Assert.Equal({"112007410"}, Found(f, 0, "さいしん"))             ' hiragana finds the kana name
+        Assert.Equal({"610000001"}, Found(f, 1, "10mg"))                 ' half-width finds the full-width name
+        Assert.Empty(Found(f, 1, "初診"))                                 ' only the chosen master
+        Assert.Equal("該当するコードは見つかりませんでした。", f.lblFindKensu.Text)
+
+        ' An empty text searches nothing and leaves the last result.
+        Found(f, 0, "11")
+        Assert.Equal(2, Found(f, 0, "  ").Length)
+
+        ' A master not read yet keeps its first (1, 1) size.
+        ModuleMain.MstZData = New String(1, 1) {}
+        Assert.Empty(Found(f, 5, "1"))
+        Assert.StartsWith("基本マスタが読み込まれていません", f.lblFindKensu.Text)
+        f.Dispose()
+    End Sub
+
+End Class
