@@ -56,14 +56,14 @@ Partial Class Form_CodeFinder
         Me.cmbMaster.Location = New System.Drawing.Point(8, 8)
         Me.cmbMaster.Name = "cmbMaster"
         Me.cmbMaster.Size = New System.Drawing.Size(180, 21)
-        Me.cmbMaster.TabIndex = 0
+        Me.cmbMaster.TabIndex = 1
         '
         'txtFind
         '
         Me.txtFind.Location = New System.Drawing.Point(196, 8)
         Me.txtFind.Name = "txtFind"
         Me.txtFind.Size = New System.Drawing.Size(280, 20)
-        Me.txtFind.TabIndex = 1
+        Me.txtFind.TabIndex = 0
         '
         'btnFind
         '
