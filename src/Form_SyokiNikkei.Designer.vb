@@ -31,6 +31,8 @@ Partial Class Form_SyokiNikkei
         Me.btnClose = New System.Windows.Forms.Button
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer
         Me.lsvNikkei = New System.Windows.Forms.ListView
+        Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader2 = New System.Windows.Forms.ColumnHeader
         Me.Label1 = New System.Windows.Forms.Label
         Me.txtSyoki = New System.Windows.Forms.TextBox
         Me.Label2 = New System.Windows.Forms.Label
@@ -126,6 +128,7 @@ Partial Class Form_SyokiNikkei
         '
         'lsvNikkei
         '
+        Me.lsvNikkei.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2})
         Me.lsvNikkei.Dock = System.Windows.Forms.DockStyle.Fill
         Me.lsvNikkei.FullRowSelect = True
         Me.lsvNikkei.GridLines = True
@@ -136,6 +139,17 @@ Partial Class Form_SyokiNikkei
         Me.lsvNikkei.TabIndex = 1
         Me.lsvNikkei.UseCompatibleStateImageBehavior = False
         Me.lsvNikkei.View = System.Windows.Forms.View.Details
+        '
+        'ColumnHeader1
+        '
+        Me.ColumnHeader1.Text = "日付"
+        Me.ColumnHeader1.Width = 160
+        '
+        'ColumnHeader2
+        '
+        Me.ColumnHeader2.Text = "点数"
+        Me.ColumnHeader2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader2.Width = 100
         '
         'Label1
         '
@@ -203,6 +217,8 @@ Partial Class Form_SyokiNikkei
     Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
     Friend WithEvents lsvNikkei As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents txtSyoki As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label

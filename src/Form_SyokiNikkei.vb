@@ -27,7 +27,6 @@ Public Class Form_SyokiNikkei
         Dim Cnt As Integer = 0
         Dim Buf() As String
         Dim RType As String
-        Dim i As Integer
 
         ' Steps to the DispMeisaiNo-th RE or TR line, as RezeptDisp does for the detail shown.
         Do Until Cnt = DispMeisaiNo
@@ -38,20 +37,14 @@ Public Class Form_SyokiNikkei
         Loop
 
         lsvNikkei.Items.Clear()
-        lsvNikkei.Columns.Clear()
         txtSyoki.Text = ""
         Do
             Buf = Split(Replace(RezeptData(RecIndex), Chr(34), ""), ",")
             Select Case Buf(0)
                 Case "NI"
-                    ' One row a record, its fields in order.
-                    Do While lsvNikkei.Columns.Count < UBound(Buf)
-                        lsvNikkei.Columns.Add(CStr(lsvNikkei.Columns.Count + 1), 80, HorizontalAlignment.Right)
-                    Loop
-                    Dim LvItem As New ListViewItem(Buf(1))
-                    For i = 2 To UBound(Buf)
-                        LvItem.SubItems.Add(Buf(i))
-                    Next
+                    ' Field 1 is the day (YYYYMMDD), field 2 that day's points.
+                    Dim LvItem As New ListViewItem(Nengappi(SEItoWA(Buf(1)), 0))
+                    LvItem.SubItems.Add(Buf(2))
                     lsvNikkei.Items.Add(LvItem)
                 Case "SJ"
                     ' Field 1 is the note's category, field 2 its text.

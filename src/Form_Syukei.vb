@@ -56,7 +56,13 @@ Public Class Form_Syukei
                 Case "1"
                     LvItem = New ListViewItem("診療行為")
                     MstRec = GetMstSRecNo(SCode)
-                    If MstRec <> 99999999 Then MName = MstSData(MstRec, 1) : MTanni = MstSData(MstRec, 3)
+                    If MstRec <> 99999999 Then
+                        MName = MstSData(MstRec, 1) : MTanni = MstSData(MstRec, 3)
+                    Else
+                        ' A code not in S is looked for in K (ward codes), as DispSI does.
+                        MstRec = GetMstKRecNo(SCode)
+                        If MstRec <> 99999999 Then MName = MstKData(MstRec, 1)
+                    End If
                 Case "2"
                     LvItem = New ListViewItem("医薬品")
                     MstRec = GetMstYRecNo(SCode)

@@ -1,7 +1,8 @@
 Imports ERezept2
 
 ''' <summary>
-''' J24 master code finder (Form_CodeFinder).
+''' J22 find by chart number / birth date and the same patient's claims (Form_RezeptFind, shown
+''' without ShowDialog) and J24 master code finder (Form_CodeFinder).
 ''' </summary>
 Public Class FindTests
 
@@ -15,6 +16,45 @@ Public Class FindTests
         Next
         Return codes
     End Function
+
+    <Fact>
+    Public Sub RezeptFindTakesASingleMatchAndListsTheSamePatientsClaims()
+        RezeptDispTests.OpenStubs("shaho.uke", "kokuho.uke")
+        ' One match (高橋, claim 5) is taken at once; the leading zeros of a typed number do not count.
+        ModuleMain.SansyoFlag = False
+        ModuleMain.SrcMode = 1
+        ModuleMain.SrcKarteNo = "0002002"
+        ModuleMain.SrcRezeptNo = 0
+        Dim f As New Form_RezeptFind
+        f.Show()
+        Assert.Equal(5, ModuleMain.SrcRezeptNo)
+
+        ' The guide button's search (SansyoFlag) lists both of 山田's claims, found here by birth date,
+        ' and the choice marks them for the reference mode.
+        ModuleMain.SansyoFlag = True
+        ModuleMain.SrcMode = 3
+        ModuleMain.SrcBirth = "3550415"
+        f = New Form_RezeptFind
+        f.Show()
+        Assert.Equal(2, f.lsvRezeptList.Items.Count)
+        f.lsvRezeptList.Items(0).Selected = True
+        CallPrivate(f, "btnSelect_Click", f.btnSelect, EventArgs.Empty)
+        ModuleMain.SansyoFlag = False
+        Assert.Equal(1, ModuleMain.SrcRezeptNo)
+        Assert.Equal({"1", "0", "2", "0", "0"}, {ModuleMain.RezeptInfo(0, 33), ModuleMain.RezeptInfo(1, 33), ModuleMain.RezeptInfo(2, 33), ModuleMain.RezeptInfo(3, 33), ModuleMain.RezeptInfo(4, 33)})
+        Assert.Equal(2, ModuleMain.SansyoCnt)
+    End Sub
+
+    <Fact>
+    Public Sub CodeFinderFindsInTheMastersTheShownClaimLoaded()
+        RezeptDispTests.OpenStubs("shaho.uke")
+        Dim f As New Form_CodeFinder
+        CallPrivate(f, "Form_CodeFinder_Load", f, EventArgs.Empty)
+        Assert.Equal({"112007410", "112011310"}, Found(f, 0, "1120"))
+        Assert.Equal({"610406079"}, Found(f, 1, "60mg"))
+        Assert.Equal("1件見つかりました。", f.lblFindKensu.Text)
+        f.Dispose()
+    End Sub
 
     <Fact>
     Public Sub CodeFinderMatchesCodeStartNameAndKanaInTheChosenMaster()
