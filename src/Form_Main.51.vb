@@ -405,7 +405,109 @@ Partial Public Class Form_Main
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Reads a filter file (.fst, the keys FilterSetOpen reads) into the filter settings after
+    ''' FilterClear. Content conditions fill FilterContents1 to 5 with one spare row at the end, the
+    ''' layout the filter run expects; without any, FilterContents1(0, 0) stays "". FilterName is
+    ''' the file name. A bad value throws to the caller.
+    ''' </summary>
     Private Sub FilterFileRead(ByVal FilePath As String)
+        Dim FileNum As Integer = FreeFile()
+        Dim LineDataStr, ParaStr, DataStr As String
+        Dim Contents() As List(Of String) = {New List(Of String), New List(Of String), New List(Of String), New List(Of String), New List(Of String)}
+        Dim i, j, k As Integer
+
+        FilterClear()
+        FilterKa2Type = 0
+        FilterTanni = 0
+
+        FileOpen(FileNum, FilePath, OpenMode.Input)
+        Try
+            Do Until EOF(FileNum)
+                LineDataStr = LineInput(FileNum)
+                If InStr(LineDataStr, "=") = 0 Then Continue Do
+                ParaStr = LCase(Trim(VB.Left(LineDataStr, InStr(LineDataStr, "=") - 1)))
+                DataStr = Trim(VB.Right(LineDataStr, Len(LineDataStr) - InStr(LineDataStr, "=") - 1))
+                Dim Datas() As String = Split(DataStr, ",")
+
+                Select Case ParaStr
+                    Case "filterseikyu" : FilterSeikyu = CInt(DataStr)
+                    Case "filternyugai" : FilterNyuGai = CInt(DataStr)
+                    Case "filterka" : FilterKa = DataStr
+                    Case "filterka2type" : FilterKa2Type = CInt(DataStr)
+                    Case "filterka2"
+                        ' One line per department code.
+                        ReDim Preserve FilterKa2(CInt(FilterKa2Cnt) + 1)
+                        FilterKa2(CInt(FilterKa2Cnt)) = DataStr
+                        FilterKa2Cnt = CStr(CInt(FilterKa2Cnt) + 1)
+                    Case "filterrojin" : FilterRojin = If(DataStr = "1", 1, 0)
+                    Case "filterkourei" : FilterKourei = If(DataStr = "1", 1, 0)
+                    Case "filtertaisyoku" : FilterTaisyoku = If(DataStr = "1", 1, 0)
+                    Case "filtermisyu" : FilterMisyu = If(DataStr = "1", 1, 0)
+                    Case "filterkarteidst" : FilterKarteIDSt = DataStr
+                    Case "filterkarteided" : FilterKarteIDEd = DataStr
+                    Case "filtereditkarteid" : FilterEditKarteID = If(DataStr = "1", 1, 0)
+                    Case "filtersei" : FilterSei = CInt(DataStr)
+                    Case "filternenreist" : FilterNenreiSt = CInt(DataStr)
+                    Case "filternenreied" : FilterNenreiEd = CInt(DataStr)
+                    Case "filterhoken" : FilterHoken = DataStr
+                    Case "filterhokenjoken" : FilterHokenJoken = CInt(DataStr)
+                    Case "filterkouhi"
+                        FilterKouhi(0) = Trim(Datas(0))
+                        FilterKouhi(1) = Trim(Datas(1))
+                    Case "filtertenst" : FilterTenSt = CInt(DataStr)
+                    Case "filtertened" : FilterTenEd = CInt(DataStr)
+                    Case "filtersyoki" : FilterSyoki = If(DataStr = "1", 1, 0)
+                    Case "filternikkei" : FilterNikkei = If(DataStr = "1", 1, 0)
+                    Case "filtermemo" : FilterMemo = If(DataStr = "1", 1, 0)
+                    Case "filtertenken" : FilterTenken = CInt(DataStr)
+                    Case "filtertenkenkekka" : FilterTenkenKekka = CInt(DataStr)
+                    Case "filterjiyuu", "filtertokki"
+                        ' Three places each, empty where unused.
+                        For i = 0 To 2
+                            If ParaStr = "filterjiyuu" Then FilterJiyuu(i) = Trim(Datas(i)) Else FilterTokki(i) = Trim(Datas(i))
+                        Next
+                    Case "filterhyojyunhutankubun" : FilterHyojyunHutanKubun = DataStr
+                    Case "filterdpcnyuinkubun" : FilterDPCNyuinKubun = DataStr
+                    Case "filtertanni" : FilterTanni = CInt(DataStr)
+                    Case "filterjoken", "filterunmatch", "filterexceedday"
+                        For i = 0 To 4
+                            Select Case ParaStr
+                                Case "filterjoken" : FilterJoken(i) = CInt(Datas(i))
+                                Case "filterunmatch" : FilterUnMatch(i) = CInt(Datas(i))
+                                Case Else : FilterExceedDay(i) = CInt(Datas(i))
+                            End Select
+                        Next
+                    Case "filtercontents1", "filtercontents2", "filtercontents3", "filtercontents4", "filtercontents5"
+                        ' Ten columns are required.
+                        If UBound(Datas) < 9 Then Throw New FormatException(LineDataStr)
+                        Contents(CInt(VB.Right(ParaStr, 1)) - 1).Add(DataStr)
+                End Select
+            Loop
+        Finally
+            FileClose(FileNum)
+        End Try
+
+        For i = 0 To 4
+            FilterItemCount(i) = Contents(i).Count
+            If Contents(i).Count = 0 Then Continue For
+            Dim Rows(Contents(i).Count, 10) As String
+            For k = 0 To Contents(i).Count - 1
+                Dim Datas() As String = Split(Contents(i)(k), ",")
+                For j = 0 To 9
+                    Rows(k, j) = Trim(Datas(j))
+                Next
+            Next
+            Select Case i
+                Case 0 : FilterContents1 = Rows
+                Case 1 : FilterContents2 = Rows
+                Case 2 : FilterContents3 = Rows
+                Case 3 : FilterContents4 = Rows
+                Case 4 : FilterContents5 = Rows
+            End Select
+        Next
+
+        FilterName = Path.GetFileNameWithoutExtension(FilePath)
     End Sub
 
 End Class

@@ -10,7 +10,7 @@ Partial Public Class Form_RezeptFilter
 #End Region
 
     ''' <summary>フォームロード</summary>
-    Private Sub Form_RezeptFilter_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_RezeptFilter_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Only the exact value "Admin" shows the two save buttons, and any other mode, including
         ' an empty one, hides them. Both branches set Visible, so the result never rests on the
@@ -416,7 +416,265 @@ Partial Public Class Form_RezeptFilter
 
     End Sub
 
+    ''' <summary>フィルタ内容を画面にセット（FilterSetOpen がファイルから行うのと同じ対応で、現在のフィルタ設定から）</summary>
     Private Sub FilterContentsSet()
+        Dim i, Cnt As Integer
+        Dim s As String
+
+        cmbSyahoKokuho.SelectedIndex = FilterSeikyu
+        cmbNyuGai.SelectedIndex = FilterNyuGai
+        ' FilterKa holds 1-based item numbers, "0" for none.
+        If FilterKa <> "0" Then
+            For Each s In Split(FilterKa, ",")
+                clbKa.SetItemChecked(CInt(s) - 1, True)
+            Next
+        End If
+        Select Case FilterKa2Type
+            Case 1
+                rdiKa2Main.Checked = True
+            Case 2
+                rdiKa2Multi.Checked = True
+        End Select
+        For i = 0 To CInt(FilterKa2Cnt) - 1
+            For Cnt = 0 To SpecialKaCnt - 1
+                If SpecialKaCode(Cnt) = FilterKa2(i) Then clbKa2.SetItemChecked(Cnt, True)
+            Next
+        Next
+        chkRoujin.Checked = (FilterRojin = 1)
+        chkKourei.Checked = (FilterKourei = 1)
+        chkTaisyoku.Checked = (FilterTaisyoku = 1)
+        chkMisyu.Checked = (FilterMisyu = 1)
+        txtKarteIDSt.Text = FilterKarteIDSt
+        txtKarteIDEd.Text = FilterKarteIDEd
+        chkEditKarteID.Checked = (FilterEditKarteID = 1)
+        chkMale.Checked = (FilterSei = 1)
+        chkFemale.Checked = (FilterSei = 2)
+        txtOldSt.Text = FilterNenreiSt
+        txtOldEd.Text = FilterNenreiEd
+        txtHo.Text = FilterHoken
+        If FilterHokenJoken = 1 Then rdiHoMatch.Checked = True
+        txtKo1.Text = FilterKouhi(0)
+        txtKo2.Text = FilterKouhi(1)
+        txtTenSt.Text = FilterTenSt
+        txtTenEd.Text = FilterTenEd
+        chkSyoki.Checked = (FilterSyoki = 1)
+        chkNikkei.Checked = (FilterNikkei = 1)
+        chkMemo.Checked = (FilterMemo = 1)
+        cmbTenken.SelectedIndex = FilterTenken
+        Select Case FilterTenkenKekka
+            Case 1
+                rdiTenkenKekka.Checked = True
+            Case 2
+                rdiTenkenKekkaNo.Checked = True
+        End Select
+        ' 事由 holds 1-based item numbers and 特記 the two-digit code in front of each item.
+        For i = 0 To 2
+            If FilterJiyuu(i) <> "" Then clbJiyuu.SetItemChecked(CInt(FilterJiyuu(i)) - 1, True)
+            For Cnt = 0 To clbTokki.Items.Count - 1
+                If FilterTokki(i) <> "" AndAlso ZeroStr(FilterTokki(i), 2, 0) = Mid(clbTokki.Items(Cnt), 1, 2) Then clbTokki.SetItemChecked(Cnt, True)
+            Next
+        Next
+        chkHyojyunHutan1.Checked = (InStr(FilterHyojyunHutanKubun, "1") <> 0)
+        chkHyojyunHutan2.Checked = (InStr(FilterHyojyunHutanKubun, "2") <> 0)
+        chkHyojyunHutan3.Checked = (InStr(FilterHyojyunHutanKubun, "3") <> 0)
+        chkHyojyunHutan4.Checked = (InStr(FilterHyojyunHutanKubun, "4") <> 0)
+        chkDPCNyuinKubun1.Checked = (InStr(FilterDPCNyuinKubun, "1") <> 0)
+        chkDPCNyuinKubun2.Checked = (InStr(FilterDPCNyuinKubun, "2") <> 0)
+        chkDPCNyuinKubun3.Checked = (InStr(FilterDPCNyuinKubun, "3") <> 0)
+        cmbFilterTanni.SelectedIndex = FilterTanni
+        If FilterJoken(0) = 1 Then rdiAnd1.Checked = True
+        If FilterJoken(1) = 1 Then rdiAnd2.Checked = True
+        If FilterJoken(2) = 1 Then rdiAnd3.Checked = True
+        If FilterJoken(3) = 1 Then rdiAnd4.Checked = True
+        If FilterJoken(4) = 1 Then rdiAnd5.Checked = True
+        chkUnMatch1.Checked = (FilterUnMatch(0) = 1)
+        chkUnMatch2.Checked = (FilterUnMatch(1) = 1)
+        chkUnMatch3.Checked = (FilterUnMatch(2) = 1)
+        chkUnMatch4.Checked = (FilterUnMatch(3) = 1)
+        chkUnMatch5.Checked = (FilterUnMatch(4) = 1)
+        chkExceedDay1.Checked = (FilterExceedDay(0) = 1)
+        chkExceedDay2.Checked = (FilterExceedDay(1) = 1)
+        chkExceedDay3.Checked = (FilterExceedDay(2) = 1)
+        chkExceedDay4.Checked = (FilterExceedDay(3) = 1)
+        chkExceedDay5.Checked = (FilterExceedDay(4) = 1)
+        JyokenListSet(lsvJyokenList1, FilterContents1)
+        JyokenListSet(lsvJyokenList2, FilterContents2)
+        JyokenListSet(lsvJyokenList3, FilterContents3)
+        JyokenListSet(lsvJyokenList4, FilterContents4)
+        JyokenListSet(lsvJyokenList5, FilterContents5)
+
+        JyokenNavi1()
+        JyokenNavi2()
+        JyokenNavi3()
+        JyokenNavi4()
+        JyokenNavi5()
+        ListAjust("JL1")
+        ListAjust("JL2")
+        ListAjust("JL3")
+        ListAjust("JL4")
+        ListAjust("JL5")
+    End Sub
+
+    ''' <summary>条件の配列を条件リストに（最初の空の行まで）</summary>
+    Private Sub JyokenListSet(ByVal lsv As ListView, ByVal Contents(,) As String)
+        For i As Integer = 0 To UBound(Contents)
+            If Contents(i, 0) = "" Then Exit For
+            Dim item As ListViewItem = lsv.Items.Add(Contents(i, 0))
+            For j As Integer = 1 To 9
+                item.SubItems.Add(Contents(i, j))
+            Next
+        Next
+    End Sub
+
+    ''' <summary>条件リストを条件の配列に（行数＋１行、最後の行は条件ではない）</summary>
+    Private Function JyokenListGet(ByVal lsv As ListView) As String(,)
+        Dim Contents(lsv.Items.Count, 10) As String
+        For i As Integer = 0 To lsv.Items.Count - 1
+            For j As Integer = 0 To 9
+                Contents(i, j) = lsv.Items(i).SubItems(j).Text
+            Next
+        Next
+        Return Contents
+    End Function
+
+    ''' <summary>設定・保存の前の入力チェック</summary>
+    Private Function FilterInputCheck() As Boolean
+        If clbJiyuu.CheckedItems.Count > 3 Or clbTokki.CheckedItems.Count > 3 Then
+            MsgBox("事由と特記はそれぞれ３つまで選択できます。", MsgBoxStyle.Exclamation, "フィルタ設定")
+            Return False
+        End If
+        If Not (IsNumeric(txtOldSt.Text) And IsNumeric(txtOldEd.Text) And IsNumeric(txtTenSt.Text) And IsNumeric(txtTenEd.Text)) Then
+            MsgBox("年齢範囲と点数指定は数値で入力してください。", MsgBoxStyle.Exclamation, "フィルタ設定")
+            Return False
+        End If
+        Return True
+    End Function
+
+    ''' <summary>診療科のチェック項目番号（1～）のカンマ区切り、なしは "0"</summary>
+    Private Function KaStr() As String
+        Dim s As String = "0"
+        For Each i As Integer In clbKa.CheckedIndices
+            If s = "0" Then s = CStr(i + 1) Else s = s & "," & (i + 1)
+        Next
+        Return s
+    End Function
+
+    Private Function Ka2Type() As Integer
+        Return If(rdiKa2Main.Checked, 1, If(rdiKa2Multi.Checked, 2, 0))
+    End Function
+
+    ''' <summary>性別 1=男 2=女、両方か指定なしは 0</summary>
+    Private Function Sei() As Integer
+        Return If(chkMale.Checked = chkFemale.Checked, 0, If(chkMale.Checked, 1, 2))
+    End Function
+
+    Private Function TenkenKekka() As Integer
+        Return If(rdiTenkenKekka.Checked, 1, If(rdiTenkenKekkaNo.Checked, 2, 0))
+    End Function
+
+    ''' <summary>事由（項目番号 1～）または特記（先頭２桁のコード）のチェック３つまで</summary>
+    Private Function CheckedCodes(ByVal clb As CheckedListBox) As String()
+        Dim Codes() As String = {"", "", ""}
+        Dim n As Integer = 0
+        For Each i As Integer In clb.CheckedIndices
+            Codes(n) = If(clb Is clbTokki, Mid(clb.Items(i), 1, 2), CStr(i + 1))
+            n += 1
+        Next
+        Return Codes
+    End Function
+
+    ''' <summary>チェックされたものの番号（1～）を並べた文字列（例 "13"）</summary>
+    Private Function CheckedNos(ByVal ParamArray chk() As CheckBox) As String
+        Dim s As String = ""
+        For i As Integer = 0 To UBound(chk)
+            If chk(i).Checked Then s = s & (i + 1)
+        Next
+        Return s
+    End Function
+
+    ''' <summary>条件１～５のチェックの有無を "1"／"0" で</summary>
+    Private Function Flags(ByVal ParamArray chk() As Object) As String()
+        Dim f(UBound(chk)) As String
+        For i As Integer = 0 To UBound(chk)
+            f(i) = If(chk(i).Checked, "1", "0")
+        Next
+        Return f
+    End Function
+
+    ''' <summary>フィルタ設定：画面の条件をフィルタ設定に入れて閉じる</summary>
+    Private Sub btnSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
+        Dim i As Integer
+
+        If Not FilterInputCheck() Then Exit Sub
+
+        FilterSeikyu = cmbSyahoKokuho.SelectedIndex
+        FilterNyuGai = cmbNyuGai.SelectedIndex
+        FilterKa = KaStr()
+        FilterKa2Type = Ka2Type()
+        FilterKa2Cnt = CStr(clbKa2.CheckedIndices.Count)
+        ReDim FilterKa2(clbKa2.CheckedIndices.Count)
+        For i = 0 To clbKa2.CheckedIndices.Count - 1
+            FilterKa2(i) = SpecialKaCode(clbKa2.CheckedIndices(i))
+        Next
+        FilterRojin = If(chkRoujin.Checked, 1, 0)
+        FilterKourei = If(chkKourei.Checked, 1, 0)
+        FilterTaisyoku = If(chkTaisyoku.Checked, 1, 0)
+        FilterMisyu = If(chkMisyu.Checked, 1, 0)
+        FilterKarteIDSt = txtKarteIDSt.Text
+        FilterKarteIDEd = txtKarteIDEd.Text
+        FilterEditKarteID = If(chkEditKarteID.Checked, 1, 0)
+        FilterSei = Sei()
+        FilterNenreiSt = CInt(txtOldSt.Text)
+        FilterNenreiEd = CInt(txtOldEd.Text)
+        FilterHoken = txtHo.Text
+        FilterHokenJoken = If(rdiHoMatch.Checked, 1, 0)
+        FilterKouhi(0) = txtKo1.Text
+        FilterKouhi(1) = txtKo2.Text
+        FilterTenSt = CInt(txtTenSt.Text)
+        FilterTenEd = CInt(txtTenEd.Text)
+        FilterSyoki = If(chkSyoki.Checked, 1, 0)
+        FilterNikkei = If(chkNikkei.Checked, 1, 0)
+        FilterMemo = If(chkMemo.Checked, 1, 0)
+        FilterTenken = cmbTenken.SelectedIndex
+        FilterTenkenKekka = TenkenKekka()
+        CheckedCodes(clbJiyuu).CopyTo(FilterJiyuu, 0)
+        CheckedCodes(clbTokki).CopyTo(FilterTokki, 0)
+        FilterHyojyunHutanKubun = CheckedNos(chkHyojyunHutan1, chkHyojyunHutan2, chkHyojyunHutan3, chkHyojyunHutan4)
+        FilterDPCNyuinKubun = CheckedNos(chkDPCNyuinKubun1, chkDPCNyuinKubun2, chkDPCNyuinKubun3)
+        FilterTanni = cmbFilterTanni.SelectedIndex
+        Dim Joken() As String = Flags(rdiAnd1, rdiAnd2, rdiAnd3, rdiAnd4, rdiAnd5)
+        Dim UnMatch() As String = Flags(chkUnMatch1, chkUnMatch2, chkUnMatch3, chkUnMatch4, chkUnMatch5)
+        Dim ExceedDay() As String = Flags(chkExceedDay1, chkExceedDay2, chkExceedDay3, chkExceedDay4, chkExceedDay5)
+        Dim lsv() As ListView = {lsvJyokenList1, lsvJyokenList2, lsvJyokenList3, lsvJyokenList4, lsvJyokenList5}
+        For i = 0 To 4
+            FilterJoken(i) = CInt(Joken(i))
+            FilterUnMatch(i) = CInt(UnMatch(i))
+            FilterExceedDay(i) = CInt(ExceedDay(i))
+            FilterItemCount(i) = lsv(i).Items.Count
+        Next
+        FilterContents1 = JyokenListGet(lsvJyokenList1)
+        FilterContents2 = JyokenListGet(lsvJyokenList2)
+        FilterContents3 = JyokenListGet(lsvJyokenList3)
+        FilterContents4 = JyokenListGet(lsvJyokenList4)
+        FilterContents5 = JyokenListGet(lsvJyokenList5)
+
+        FilterSet = True
+        FilterName = FilterNewName
+        Me.Close()
+    End Sub
+
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        FilterSet = False
+        Me.Close()
+    End Sub
+
+    Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
+        FilterContentsClear()
+        JyokenNavi1()
+        JyokenNavi2()
+        JyokenNavi3()
+        JyokenNavi4()
+        JyokenNavi5()
     End Sub
 
 End Class

@@ -387,19 +387,165 @@ Partial Public Class Form_RezeptFilter
 
 #End Region
 
+#Region "フィルタ設定ファイルＳａｖｅ"
+    ''' <summary>
+    ''' Writes the screen's settings as a .fst in the layout FilterSetOpen reads, one "Key = value"
+    ''' line each. OpenMode 0 starts in the personal folder and remembers the folder chosen; any
+    ''' other value starts in the shared folder.
+    ''' </summary>
+    Private Sub FilterSetSave(ByVal TitleStr As String, ByVal OpenMode As Integer)
+        Dim FilePath As String
+        Dim FileNum As Integer
+        Dim i As Integer
+        Dim s As String
+
+        If Not FilterInputCheck() Then Exit Sub
+
+        With SaveFileDialog1
+            .AddExtension = True
+            .DefaultExt = "fst"
+            .Filter = "フィルタ設定ファイル(*.fst)|*.fst"
+            .FilterIndex = 1
+            If OpenMode = 0 Then
+                .InitialDirectory = UserFilterFolder
+            Else
+                .InitialDirectory = SharedFilterFolder
+            End If
+            .OverwritePrompt = True
+            .Title = TitleStr
+            .FileName = FilterNewName
+            If .ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
+
+            FilePath = .FileName
+        End With
+
+        If Trim(FilePath) = "" Then Exit Sub
+
+        If OpenMode = 0 And Mid(FilePath, 1, InStrRev(FilePath, "\")) <> SharedFilterFolder Then
+            UserFilterFolder = Mid(FilePath, 1, InStrRev(FilePath, "\"))
+        End If
+
+        FileNum = FreeFile()
+
+        Try
+            FileOpen(FileNum, FilePath, Microsoft.VisualBasic.OpenMode.Output)
+            PrintLine(FileNum, "FilterSeikyu = " & cmbSyahoKokuho.SelectedIndex)
+            PrintLine(FileNum, "FilterNyuGai = " & cmbNyuGai.SelectedIndex)
+            PrintLine(FileNum, "FilterKa = " & KaStr())
+            PrintLine(FileNum, "FilterKa2Type = " & Ka2Type())
+            For Each i In clbKa2.CheckedIndices
+                PrintLine(FileNum, "FilterKa2 = " & SpecialKaCode(i))
+            Next
+            PrintLine(FileNum, "FilterRojin = " & If(chkRoujin.Checked, 1, 0))
+            PrintLine(FileNum, "FilterKourei = " & If(chkKourei.Checked, 1, 0))
+            PrintLine(FileNum, "FilterTaisyoku = " & If(chkTaisyoku.Checked, 1, 0))
+            PrintLine(FileNum, "FilterMisyu = " & If(chkMisyu.Checked, 1, 0))
+            PrintLine(FileNum, "FilterKarteIDSt = " & txtKarteIDSt.Text)
+            PrintLine(FileNum, "FilterKarteIDEd = " & txtKarteIDEd.Text)
+            PrintLine(FileNum, "FilterEditKarteID = " & If(chkEditKarteID.Checked, 1, 0))
+            PrintLine(FileNum, "FilterSei = " & Sei())
+            PrintLine(FileNum, "FilterNenreiSt = " & txtOldSt.Text)
+            PrintLine(FileNum, "FilterNenreiEd = " & txtOldEd.Text)
+            PrintLine(FileNum, "FilterHoken = " & txtHo.Text)
+            PrintLine(FileNum, "FilterHokenJoken = " & If(rdiHoMatch.Checked, 1, 0))
+            PrintLine(FileNum, "FilterKouhi = " & txtKo1.Text & "," & txtKo2.Text)
+            PrintLine(FileNum, "FilterTenSt = " & txtTenSt.Text)
+            PrintLine(FileNum, "FilterTenEd = " & txtTenEd.Text)
+            PrintLine(FileNum, "FilterSyoki = " & If(chkSyoki.Checked, 1, 0))
+            PrintLine(FileNum, "FilterNikkei = " & If(chkNikkei.Checked, 1, 0))
+            PrintLine(FileNum, "FilterMemo = " & If(chkMemo.Checked, 1, 0))
+            PrintLine(FileNum, "FilterTenken = " & cmbTenken.SelectedIndex)
+            PrintLine(FileNum, "FilterTenkenKekka = " & TenkenKekka())
+            PrintLine(FileNum, "FilterJiyuu = " & Join(CheckedCodes(clbJiyuu), ","))
+            PrintLine(FileNum, "FilterTokki = " & Join(CheckedCodes(clbTokki), ","))
+            PrintLine(FileNum, "FilterHyojyunHutanKubun = " & CheckedNos(chkHyojyunHutan1, chkHyojyunHutan2, chkHyojyunHutan3, chkHyojyunHutan4))
+            PrintLine(FileNum, "FilterDPCNyuinKubun = " & CheckedNos(chkDPCNyuinKubun1, chkDPCNyuinKubun2, chkDPCNyuinKubun3))
+            PrintLine(FileNum, "FilterTanni = " & cmbFilterTanni.SelectedIndex)
+            PrintLine(FileNum, "FilterJoken = " & Join(Flags(rdiAnd1, rdiAnd2, rdiAnd3, rdiAnd4, rdiAnd5), ","))
+            PrintLine(FileNum, "FilterUnMatch = " & Join(Flags(chkUnMatch1, chkUnMatch2, chkUnMatch3, chkUnMatch4, chkUnMatch5), ","))
+            PrintLine(FileNum, "FilterExceedDay = " & Join(Flags(chkExceedDay1, chkExceedDay2, chkExceedDay3, chkExceedDay4, chkExceedDay5), ","))
+            ' One line per condition row, its ten columns joined by commas.
+            Dim lsv() As ListView = {lsvJyokenList1, lsvJyokenList2, lsvJyokenList3, lsvJyokenList4, lsvJyokenList5}
+            For i = 0 To 4
+                For Each item As ListViewItem In lsv(i).Items
+                    s = item.Text
+                    For j As Integer = 1 To 9
+                        s = s & "," & item.SubItems(j).Text
+                    Next
+                    PrintLine(FileNum, "FilterContents" & (i + 1) & " = " & s)
+                Next
+            Next
+            FileClose(FileNum)
+
+            FilterNewName = System.IO.Path.GetFileNameWithoutExtension(FilePath)
+        Catch ex As System.Exception
+            FileClose(FileNum)
+            MsgBox("設定ファイルを保存中にエラーが発生しました。" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "設定保存")
+        End Try
+
+    End Sub
+#End Region
+
+    Private Sub btnSetRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetRead.Click
+        FilterSetOpen("フィルタ設定ファイル（ユーザー）を指定してください。", 0)
+    End Sub
+
+    Private Sub btnSetReadAdmin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetReadAdmin.Click
+        FilterSetOpen("フィルタ設定ファイル（共有）を指定してください。", 1)
+    End Sub
+
+    Private Sub btnSetSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetSave.Click
+        FilterSetSave("フィルタ設定ファイル（ユーザー）の保存先を指定してください。", 0)
+    End Sub
+
+    Private Sub btnSetSaveAdmin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetSaveAdmin.Click
+        FilterSetSave("フィルタ設定ファイル（共有）の保存先を指定してください。", 1)
+    End Sub
+
+    ''' <summary>共有フィルタフォルダの指定（管理者のみ表示）</summary>
+    Private Sub btnSetSaveAdminFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetSaveAdminFolder.Click
+        With FolderBrowserDialog1
+            .Description = "共有フィルタ設定ファイルのフォルダを指定してください。"
+            .SelectedPath = SharedFilterFolder
+            If .ShowDialog() = Windows.Forms.DialogResult.Cancel OrElse .SelectedPath = "" Then Exit Sub
+            ' Kept with a trailing "\", the form the folder comparisons expect.
+            SharedFilterFolder = .SelectedPath & "\"
+        End With
+    End Sub
+
+    ''' <summary>条件の抽出方法の説明文（フィルタ実行の「いずれか／すべて」「一致／不一致」に合わせる）</summary>
+    Private Function NaviStr(ByVal AndFlg As Boolean, ByVal UnMatchFlg As Boolean) As String
+        Return "※条件リストの" & If(AndFlg, "すべて", "どれか") & If(UnMatchFlg, "不一致", "一致") & "で抽出。"
+    End Function
+
     Private Sub JyokenNavi1()
+        lblNavi1.Text = NaviStr(rdiAnd1.Checked, chkUnMatch1.Checked)
     End Sub
 
     Private Sub JyokenNavi2()
+        lblNavi2.Text = NaviStr(rdiAnd2.Checked, chkUnMatch2.Checked)
     End Sub
 
     Private Sub JyokenNavi3()
+        lblNavi3.Text = NaviStr(rdiAnd3.Checked, chkUnMatch3.Checked)
     End Sub
 
     Private Sub JyokenNavi4()
+        lblNavi4.Text = NaviStr(rdiAnd4.Checked, chkUnMatch4.Checked)
     End Sub
 
     Private Sub JyokenNavi5()
+        lblNavi5.Text = NaviStr(rdiAnd5.Checked, chkUnMatch5.Checked)
+    End Sub
+
+    Private Sub JyokenNavi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdiOr1.Click, rdiAnd1.Click, chkUnMatch1.Click, rdiOr2.Click, rdiAnd2.Click, chkUnMatch2.Click, rdiOr3.Click, rdiAnd3.Click, chkUnMatch3.Click, rdiOr4.Click, rdiAnd4.Click, chkUnMatch4.Click, rdiOr5.Click, rdiAnd5.Click, chkUnMatch5.Click
+        Select Case Strings.Right(sender.Name, 1)
+            Case "1" : JyokenNavi1()
+            Case "2" : JyokenNavi2()
+            Case "3" : JyokenNavi3()
+            Case "4" : JyokenNavi4()
+            Case "5" : JyokenNavi5()
+        End Select
     End Sub
 
 End Class
