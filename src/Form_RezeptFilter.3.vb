@@ -395,9 +395,6 @@ Partial Public Class Form_RezeptFilter
     ''' </summary>
     Private Sub FilterSetSave(ByVal TitleStr As String, ByVal OpenMode As Integer)
         Dim FilePath As String
-        Dim FileNum As Integer
-        Dim i As Integer
-        Dim s As String
 
         If Not FilterInputCheck() Then Exit Sub
 
@@ -425,10 +422,23 @@ Partial Public Class Form_RezeptFilter
             UserFilterFolder = Mid(FilePath, 1, InStrRev(FilePath, "\"))
         End If
 
-        FileNum = FreeFile()
-
         Try
-            FileOpen(FileNum, FilePath, Microsoft.VisualBasic.OpenMode.Output)
+            FilterFileWrite(FilePath)
+            FilterNewName = System.IO.Path.GetFileNameWithoutExtension(FilePath)
+        Catch ex As System.Exception
+            MsgBox("設定ファイルを保存中にエラーが発生しました。" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "設定保存")
+        End Try
+
+    End Sub
+
+    ''' <summary>画面の設定を .fst に書き込む</summary>
+    Private Sub FilterFileWrite(ByVal FilePath As String)
+        Dim FileNum As Integer = FreeFile()
+        Dim i As Integer
+        Dim s As String
+
+        FileOpen(FileNum, FilePath, Microsoft.VisualBasic.OpenMode.Output)
+        Try
             PrintLine(FileNum, "FilterSeikyu = " & cmbSyahoKokuho.SelectedIndex)
             PrintLine(FileNum, "FilterNyuGai = " & cmbNyuGai.SelectedIndex)
             PrintLine(FileNum, "FilterKa = " & KaStr())
@@ -475,14 +485,9 @@ Partial Public Class Form_RezeptFilter
                     PrintLine(FileNum, "FilterContents" & (i + 1) & " = " & s)
                 Next
             Next
+        Finally
             FileClose(FileNum)
-
-            FilterNewName = System.IO.Path.GetFileNameWithoutExtension(FilePath)
-        Catch ex As System.Exception
-            FileClose(FileNum)
-            MsgBox("設定ファイルを保存中にエラーが発生しました。" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "設定保存")
         End Try
-
     End Sub
 #End Region
 
