@@ -53,6 +53,29 @@ Public Class FilterTests
     End Sub
 
     <Fact>
+    Public Sub MasterRowsBecomeConditionsWithQuantities()
+        RezeptDispTests.OpenStubs("shaho.uke")
+        Dim f As Form_RezeptFilter = NewDialog()
+        f.txtReCode.Text = "62"
+        CallPrivate(f, "btnLimit_Click", f.btnLimit, EventArgs.Empty)
+        Assert.Equal(2, f.lsvSelectList.Items.Count)
+        Assert.Equal("医薬", f.lsvSelectList.Items(0).Text)
+        f.lsvSelectList.Items(0).Selected = True
+        CallPrivate(f, "btnSelectSet_Click", f.btnSelectSet, EventArgs.Empty)
+
+        f.lsvJyokenList1.Items(0).Selected = True
+        Assert.Equal(f.lsvSelectList.Items(0).SubItems(3).Text, f.lblItemName1.Text)
+        f.txtRyo1.Text = "3"
+        f.cmbRyoHantei1.SelectedIndex = 1
+        CallPrivate(f, "btnRegist_Click", f.btnRegist1, EventArgs.Empty)
+        CallPrivate(f, "btnSet_Click", f.btnSet, EventArgs.Empty)
+
+        Assert.Equal("620004110", ModuleMain.FilterContents1(0, 1))
+        Assert.Equal("3", ModuleMain.FilterContents1(0, 6))
+        Assert.Equal("以上", ModuleMain.FilterContents1(0, 9))
+    End Sub
+
+    <Fact>
     Public Sub SavedFileReadsBackIntoTheFilterAndTheDialog()
         Dim fst As String = Path.Combine(Path.GetTempPath(), "外来検索.fst")
         Dim f As Form_RezeptFilter = NewDialog()
@@ -110,6 +133,68 @@ Public Class FilterTests
         CallPrivate(MainForm(), "FilterFileRead", fst)
         Assert.Equal(100, ModuleMain.FilterTenSt)
         Assert.Equal("", ModuleMain.FilterContents1(0, 0))
+    End Sub
+
+    ''' <summary>The claims left shown (RezeptInfo column 4 not "0"), by index: shaho.uke's 山田, 鈴木, 山田, then kokuho.uke's 佐藤, 高橋.</summary>
+    Private Function Shown() As String
+        Dim k As New List(Of String)
+        For i As Integer = 0 To ModuleMain.RezeptMax - 1
+            If ModuleMain.RezeptInfo(i, 4) <> "0" Then k.Add(CStr(i))
+        Next
+        Return String.Join(",", k)
+    End Function
+
+    ''' <summary>A .fst of the given lines, read by FilterFileRead and run by FilterSetRun on the stub claims.</summary>
+    Private Function RunFilter(ByVal ParamArray lines() As String) As String
+        Dim main As Form_Main = RezeptDispTests.OpenStubs("shaho.uke", "kokuho.uke")
+        Dim fst As String = Path.Combine(Path.GetTempPath(), "rule.fst")
+        File.WriteAllLines(fst, lines)
+        CallPrivate(main, "FilterFileRead", fst)
+        CallPrivate(main, "FilterSetRun")
+        Return Shown()
+    End Function
+
+    <Fact>
+    Public Sub DroppedFilterFileFiltersTheClaims()
+        Dim main As Form_Main = RezeptDispTests.OpenStubs("shaho.uke", "kokuho.uke")
+        Dim fst As String = Path.Combine(Path.GetTempPath(), "再診.fst")
+        File.WriteAllLines(fst, {"FilterSeikyu = 1", "FilterContents1 = 診療,112007410,A001,再診料,75,,,,,"})
+        Dim drop As New DataObject(DataFormats.FileDrop, New String() {fst})
+
+        CallPrivate(main, "Form_Main_DragDrop", main, New DragEventArgs(drop, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+
+        ' 社保 only, with 再診料: both 山田 claims.
+        Assert.Equal("0,2", Shown())
+        Assert.Equal("再診", ModuleMain.FilterName)
+        Assert.True(main.btnReleaseFilterSet.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub OrAndUnmatchDecideAGroup()
+        ' 再診料 and カルボシステイン: 山田 (0) and 高橋 (4) have both, the second 山田 (2) only 再診料.
+        Dim rows() As String = {"FilterContents1 = 診療,112007410,,,,,,,,", "FilterContents1 = 医薬,620004110,,,,,,,,"}
+        Assert.Equal("0,2,4", RunFilter(rows.Concat({"FilterJoken = 0,0,0,0,0", "FilterUnMatch = 0,0,0,0,0"}).ToArray()))
+        Assert.Equal("1,2,3", RunFilter(rows.Concat({"FilterJoken = 0,0,0,0,0", "FilterUnMatch = 1,0,0,0,0"}).ToArray()))
+        Assert.Equal("0,4", RunFilter(rows.Concat({"FilterJoken = 1,0,0,0,0", "FilterUnMatch = 0,0,0,0,0"}).ToArray()))
+        Assert.Equal("1,3", RunFilter(rows.Concat({"FilterJoken = 1,0,0,0,0", "FilterUnMatch = 1,0,0,0,0"}).ToArray()))
+        ' A second group narrows the first: 外来管理加算 is only in the first 山田 claim.
+        Assert.Equal("0", RunFilter(rows.Concat({"FilterContents2 = 診療,112011310,,,,,,,,"}).ToArray()))
+    End Sub
+
+    <Fact>
+    Public Sub QuantityCountAndTotalCompareAsChosen()
+        ' カルボシステイン: 山田 3 錠 x 7 (total 21), 高橋 2 錠 x 5 (total 10).
+        Assert.Equal("0", RunFilter("FilterContents1 = 医薬,620004110,,,,,3,,,以上"))
+        Assert.Equal("4", RunFilter("FilterContents1 = 医薬,620004110,,,,,2,,,等しい"))
+        Assert.Equal("4", RunFilter("FilterContents1 = 医薬,620004110,,,,,,5,,以下"))
+        Assert.Equal("0", RunFilter("FilterContents1 = 医薬,620004110,,,,,,,20,以上"))
+    End Sub
+
+    <Fact>
+    Public Sub PerPatientKeepsEveryClaimOfAMatchedPatient()
+        ' 初診料 is only in the first of 山田's two claims.
+        Assert.Equal("0", RunFilter("FilterTanni = 0", "FilterContents1 = 診療,111000110,,,,,,,,"))
+        Assert.Equal("0,2", RunFilter("FilterTanni = 1", "FilterContents1 = 診療,111000110,,,,,,,,"))
     End Sub
 
 End Class
