@@ -479,8 +479,6 @@ Partial Public Class Form_Main
                             End Select
                         Next
                     Case "filtercontents1", "filtercontents2", "filtercontents3", "filtercontents4", "filtercontents5"
-                        ' Ten columns are required.
-                        If UBound(Datas) < 9 Then Throw New FormatException(LineDataStr)
                         Contents(CInt(VB.Right(ParaStr, 1)) - 1).Add(DataStr)
                 End Select
             Loop
@@ -492,6 +490,7 @@ Partial Public Class Form_Main
             FilterItemCount(i) = Contents(i).Count
             If Contents(i).Count = 0 Then Continue For
             Dim Rows(Contents(i).Count, 10) As String
+            ' Ten columns a row; fewer throw.
             For k = 0 To Contents(i).Count - 1
                 Dim Datas() As String = Split(Contents(i)(k), ",")
                 For j = 0 To 9
