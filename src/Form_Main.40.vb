@@ -649,8 +649,9 @@ Partial Public Class Form_Main
 
 #Region "負担区分ガイド"
     Private Sub mnuViewHutanGuide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuViewHutanGuide.Click
-        ' One guide form is created on first use and kept, so later clicks show the same instance.
-        If frmHutanKubunGuide Is Nothing Then
+        ' One guide form is kept and shown again; a new one is made only when the kept one was
+        ' closed (disposed) rather than hidden.
+        If frmHutanKubunGuide Is Nothing OrElse frmHutanKubunGuide.IsDisposed Then
             frmHutanKubunGuide = New Form_HutanKubunGuide()
         End If
 
