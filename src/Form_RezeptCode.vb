@@ -270,8 +270,8 @@ Public Class Form_RezeptCode
         If SaveFilePath <> "" Then
             Try
                 ' Saves exactly the text on screen, so the masking choice at that moment decides
-                ' what is written.
-                rtbRezeptCode.SaveFile(SaveFilePath, RichTextBoxStreamType.PlainText)
+                ' what is written, in the system code page the claim files are read with.
+                System.IO.File.WriteAllLines(SaveFilePath, rtbRezeptCode.Lines, System.Text.Encoding.GetEncoding(0))
                 If rdiRezeptCodeUnDisp.Checked Then
                     MsgBox("レセプト電算コードを保存しました。" & vbCrLf & vbCrLf & _
                         "個人情報を表示しない設定になっていますが、個人情報がコメントや症状詳記等のテキストで含まれる場合があります。" & vbCrLf & _
