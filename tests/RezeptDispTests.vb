@@ -164,6 +164,12 @@ Public Class RezeptDispTests
         Assert.NotEqual(guide, main.pnlFunctionGuide.Visible)
         CallPrivate(main, "mnuViewFunctionGuide_Click", main, EventArgs.Empty)
 
+        ' Remarks-column option: the claim-code column opens and closes again.
+        CallPrivate(main, "mnuViewTRanRezeCode_Click", main, EventArgs.Empty)
+        Assert.Equal(72, main.lsvTekiyo.Columns(4).Width)
+        CallPrivate(main, "mnuViewTRanRezeCode_Click", main, EventArgs.Empty)
+        Assert.Equal(0, main.lsvTekiyo.Columns(4).Width)
+
         ' With the law-category bar shown, turning 11/12 off drops the first and revisit rows.
         CallPrivate(main, "mnuViewHoubetu_Click", main, EventArgs.Empty)
         Assert.Contains(Rows(main.lsvTekiyo), Function(r) r.Contains("|111000110|"))
