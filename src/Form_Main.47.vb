@@ -279,6 +279,7 @@ Partial Public Class Form_Main
                             FilterKa2Type = CInt(body)
                         Case "filterka2"
                             FilterKa2(FilterCnt) = Trim(body)
+                            FilterCnt += 1
                         Case "filterrojin"
                             If FilterFlag = 1 Then _
                             FilterRojin = CInt(body)
@@ -317,9 +318,9 @@ Partial Public Class Form_Main
                         Case "filterhoken"
                             If FilterFlag = 1 Then _
                             FilterHoken = Trim(body)
-                        Case "filterhokenjyoken"
+                        Case "filterhokenjoken"
                             If FilterFlag = 1 Then _
-                            FilterNenreiEd = CInt(body)
+                            FilterHokenJoken = CInt(body)
                         Case "filterkouhi"
                             If FilterFlag = 1 Then
                                 Dim KouhiArr() As String = Split(body, ",")
