@@ -31,15 +31,15 @@ Partial Public Class Form_Main
         Dim NowDate As Date = Today
 
 
-        ' The margins are 20 page units inside the visible clip on every side. PPX and PPY below
-        ' are therefore the clip size minus 40.
-        PageWid = CInt(e.Graphics.VisibleClipBounds.Left + 20)      '   用紙左
-        PageWid2 = CInt(e.Graphics.VisibleClipBounds.Right - 20)    '   用紙右
-        PageHei = CInt(e.Graphics.VisibleClipBounds.Top + 20)       '   用紙上
-        PageHei2 = CInt(e.Graphics.VisibleClipBounds.Bottom - 20)   '   用紙下
+        ' The margins are 20 page units inside the page bounds on every side. PPX and PPY below
+        ' are therefore the page size minus 40 (under Mono the printer's visible clip is empty).
+        PageWid = CInt(e.PageBounds.Left + 20)      '   用紙左
+        PageWid2 = CInt(e.PageBounds.Right - 20)    '   用紙右
+        PageHei = CInt(e.PageBounds.Top + 20)       '   用紙上
+        PageHei2 = CInt(e.PageBounds.Bottom - 20)   '   用紙下
 
-        PPX = CInt(e.Graphics.VisibleClipBounds.Right - e.Graphics.VisibleClipBounds.Left - 40) '   印刷幅
-        PPY = CInt(e.Graphics.VisibleClipBounds.Bottom - e.Graphics.VisibleClipBounds.Top - 40) '   印刷高
+        PPX = CInt(e.PageBounds.Right - e.PageBounds.Left - 40) '   印刷幅
+        PPY = CInt(e.PageBounds.Bottom - e.PageBounds.Top - 40) '   印刷高
 
         H1 = "未点検リスト"
         H2 = "ﾁｪｯｸ 表示ﾚｾﾌﾟﾄ 入・外 診療科名 カルテ番号　　　　　 患者氏名　　　　　　 メモ"
@@ -453,10 +453,10 @@ Partial Public Class Form_Main
         Dim prnY As Integer
         Dim PointX As Integer
         Dim PointY As Integer
-        prnX = e.Graphics.VisibleClipBounds.Left
-        prnY = e.Graphics.VisibleClipBounds.Top
-        dx = e.Graphics.VisibleClipBounds.Right
-        dy = e.Graphics.VisibleClipBounds.Bottom
+        prnX = e.PageBounds.Left
+        prnY = e.PageBounds.Top
+        dx = e.PageBounds.Right
+        dy = e.PageBounds.Bottom
         ImgX = rebball.Size.Width
         ImgY = rebball.Size.Height
         '印刷可能幅がイメージサイズより大きいならば
