@@ -36,9 +36,9 @@ Partial Public Class Form_Main
             ' leaves the markers in the text.
             RezeptInfo(DispRezeptNo - 1, 25) = Replace(txtMemo.Text, vbCrLf, Chr(&HA))
         Else
-            ' Example: "a" CRLF "b" is stored as "a::b". A "::" typed by the user also comes back
-            ' as a line break.
-            RezeptInfo(DispRezeptNo - 1, 25) = Replace(txtMemo.Text, vbCrLf, "::")
+            ' Example: "a" CRLF "b" is stored as "a::b", and so is the bare LF that Enter types
+            ' under Mono. A "::" typed by the user also comes back as a line break.
+            RezeptInfo(DispRezeptNo - 1, 25) = Replace(Replace(txtMemo.Text, vbCrLf, "::"), vbLf, "::")
         End If
 
         If chkTenken.Checked = True Then

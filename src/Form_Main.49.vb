@@ -31,15 +31,19 @@ Partial Public Class Form_Main
         Dim NowDate As Date = Today
 
 
-        ' The margins are 20 page units inside the page bounds on every side. PPX and PPY below
-        ' are therefore the page size minus 40 (under Mono the printer's visible clip is empty).
-        PageWid = CInt(e.PageBounds.Left + 20)      '   用紙左
-        PageWid2 = CInt(e.PageBounds.Right - 20)    '   用紙右
-        PageHei = CInt(e.PageBounds.Top + 20)       '   用紙上
-        PageHei2 = CInt(e.PageBounds.Bottom - 20)   '   用紙下
+        ' Mono's printer places text in points whatever the page unit and has an empty visible
+        ' clip, so the page is drawn in points: PageBounds (hundredths of an inch) times 0.72.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim Area As New RectangleF(e.PageBounds.X * 0.72F, e.PageBounds.Y * 0.72F, e.PageBounds.Width * 0.72F, e.PageBounds.Height * 0.72F)
+        ' The margins are 20 points inside the page on every side. PPX and PPY below are
+        ' therefore the page size minus 40.
+        PageWid = CInt(Area.Left + 20)      '   用紙左
+        PageWid2 = CInt(Area.Right - 20)    '   用紙右
+        PageHei = CInt(Area.Top + 20)       '   用紙上
+        PageHei2 = CInt(Area.Bottom - 20)   '   用紙下
 
-        PPX = CInt(e.PageBounds.Right - e.PageBounds.Left - 40) '   印刷幅
-        PPY = CInt(e.PageBounds.Bottom - e.PageBounds.Top - 40) '   印刷高
+        PPX = CInt(Area.Right - Area.Left - 40) '   印刷幅
+        PPY = CInt(Area.Bottom - Area.Top - 40) '   印刷高
 
         H1 = "未点検リスト"
         H2 = "ﾁｪｯｸ 表示ﾚｾﾌﾟﾄ 入・外 診療科名 カルテ番号　　　　　 患者氏名　　　　　　 メモ"
