@@ -482,10 +482,11 @@ Partial Public Class Form_Main
                         Case "memo"
                             Dim DataArr() As String = Split(body, ",")
                             ' A memo line has the 1-based claim number first, so one is subtracted
-                            ' for the RezeptInfo row. Field 3 goes to column 29, and field 2, with
-                            ' double quotes removed, goes to column 25.
-                            RezeptInfo(CInt(DataArr(0) - 1), 29) = Trim(DataArr(3))
-                            RezeptInfo(CInt(DataArr(0) - 1), 25) = Replace(DataArr(2), """", "")
+                            ' for the RezeptInfo row. The last field goes to column 29, and the memo
+                            ' between the first and last double quote, which may hold commas, goes
+                            ' to column 25, as the memo list reader takes it.
+                            RezeptInfo(CInt(DataArr(0) - 1), 29) = Trim(DataArr(UBound(DataArr)))
+                            RezeptInfo(CInt(DataArr(0) - 1), 25) = Replace(Mid(body, InStr(body, """"), InStrRev(body, """") - InStr(body, """")), """", "")
                             If SpecialMemoReturn = 1 Then
                                 ' With SpecialMemoReturn = 1 the saved "::" becomes a line feed,
                                 ' so "a::b" shows as two lines.
