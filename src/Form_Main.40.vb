@@ -530,7 +530,7 @@ Partial Public Class Form_Main
                 If lblHOSeikyuTen.Text = "" Or lblHOSeikyuTen.Text = "０" Then
                     CheckFlag = False
                 Else
-                    If CheckTensu(0) <> CInt(lblHOSeikyuTen.Text) Then
+                    If CheckTensu(0) <> CInt(StrConv(lblHOSeikyuTen.Text, VbStrConv.Narrow)) Then
                         CheckFlag = False
                     End If
                 End If
@@ -551,7 +551,7 @@ Partial Public Class Form_Main
                 If lblK1SeikyuTen.Text = "" Or lblK1SeikyuTen.Text = "０" Then
                     CheckFlag = False
                 Else
-                    If CheckTensu(1) <> CInt(lblK1SeikyuTen.Text) Then
+                    If CheckTensu(1) <> CInt(StrConv(lblK1SeikyuTen.Text, VbStrConv.Narrow)) Then
                         CheckFlag = False
                     End If
                 End If
@@ -572,7 +572,7 @@ Partial Public Class Form_Main
                 If lblK2SeikyuTen.Text = "" Or lblK2SeikyuTen.Text = "０" Then
                     CheckFlag = False
                 Else
-                    If CheckTensu(2) <> CInt(lblK2SeikyuTen.Text) Then
+                    If CheckTensu(2) <> CInt(StrConv(lblK2SeikyuTen.Text, VbStrConv.Narrow)) Then
                         CheckFlag = False
                     End If
                 End If
@@ -593,7 +593,7 @@ Partial Public Class Form_Main
                 If lblK3SeikyuTen.Text = "" Or lblK3SeikyuTen.Text = "０" Then
                     CheckFlag = False
                 Else
-                    If CheckTensu(3) <> CInt(lblK3SeikyuTen.Text) Then
+                    If CheckTensu(3) <> CInt(StrConv(lblK3SeikyuTen.Text, VbStrConv.Narrow)) Then
                         CheckFlag = False
                     End If
                 End If
@@ -614,7 +614,7 @@ Partial Public Class Form_Main
                 If lblK4SeikyuTen.Text = "" Or lblK4SeikyuTen.Text = "０" Then
                     CheckFlag = False
                 Else
-                    If CheckTensu(4) <> CInt(lblK4SeikyuTen.Text) Then
+                    If CheckTensu(4) <> CInt(StrConv(lblK4SeikyuTen.Text, VbStrConv.Narrow)) Then
                         CheckFlag = False
                     End If
                 End If
