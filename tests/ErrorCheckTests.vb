@@ -6,7 +6,7 @@ Imports ERezept2
 ''' </summary>
 Public Class ErrorCheckTests
 
-    ''' <summary>Every check off, as a first start leaves them.</summary>
+    ''' <summary>Every check off, as a first start leaves them (after the main form's first load, which sets them).</summary>
     Private Shared Sub ChecksOff()
         ModuleMain.CheckFlag = 0 : ModuleMain.CheckHoken = 0 : ModuleMain.CheckKouhi = 0
         ModuleMain.CheckSyobyo = 0 : ModuleMain.CheckSyobyo2 = 0 : ModuleMain.CheckSyobyo3 = 0
@@ -70,10 +70,10 @@ Public Class ErrorCheckTests
 
     <Fact>
     Public Sub ShowingAClaimWithChecksOnFillsTheErrorListAndAnErrorRowScrollsTheRemarks()
+        Dim main As Form_Main = RezeptDispTests.OpenStubs("errorcheck.uke")
         ChecksOff()
         ModuleMain.CheckFlag = 1 : ModuleMain.CheckSyobyo = 1 : ModuleMain.CheckSyobyo3 = 1
         ModuleMain.CheckSyobyo4 = 1 : ModuleMain.CheckCode = 1 : ModuleMain.CheckTatekei = 1
-        Dim main As Form_Main = RezeptDispTests.OpenStubs("errorcheck.uke")
         Dim errs() As String = ShowClaim(main, 1)
 
         Assert.Contains("初診算定で継続病名あり", errs)
@@ -94,6 +94,124 @@ Public Class ErrorCheckTests
         Dim item02 As Integer = items.FindIndex(group60, Function(i) i.SubItems(2).Text = "02")
         Assert.True(main.lsvTekiyo.TopItem.Index > 0)
         Assert.True(main.lsvTekiyo.ClientRectangle.Contains(items(item02).Bounds.Location))
+    End Sub
+
+    <Fact>
+    Public Sub DuplicateDiseaseChecksByCodeAndByTextWithOrWithoutUtagai()
+        Dim main As Form_Main = RezeptDispTests.OpenStubs("errorcheck.uke")
+        ChecksOff()
+        ModuleMain.CheckSyobyo4 = 1
+        ' The checks after display run only with CheckFlag set.
+        Assert.DoesNotContain("重複の可能性  急性上気道炎", ShowClaim(main, 1))
+
+        ModuleMain.CheckFlag = 1
+        Dim exact() As String = ShowClaim(main, 1)
+        Assert.Contains("重複の可能性  急性上気道炎", exact)
+        Assert.DoesNotContain("重複の可能性  肺炎の疑い", exact)
+        Assert.DoesNotContain("マスタにない(160999910)", exact)
+
+        ModuleMain.CheckSyobyo4 = 2
+        Assert.Contains("重複の可能性  肺炎の疑い", ShowClaim(main, 1))
+        Assert.Equal("傷病名", main.lsvError.Items.Cast(Of ListViewItem)().Last().SubItems(1).Text)
+
+        ModuleMain.CheckSyobyo4 = 0
+        ModuleMain.CheckSyobyo3 = 1
+        Dim byCode() As String = ShowClaim(main, 1)
+        Assert.Equal(2, byCode.Count(Function(t) t.StartsWith("重複の可能性")))
+        Assert.Equal("傷病ｺｰﾄﾞ", main.lsvError.Items.Cast(Of ListViewItem)().Last().SubItems(1).Text)
+    End Sub
+
+    <Fact>
+    Public Sub FirstVisitChecksAgainstTheOtherClaimsOfThePatient()
+        Dim main As Form_Main = RezeptDispTests.OpenStubs("shaho.uke", "errorcheck.uke")
+        ChecksOff()
+        ModuleMain.CheckFlag = 1 : ModuleMain.CheckSyobyo = 1 : ModuleMain.CheckSyobyo2 = 1
+        ' shaho.uke: 1 山田 first visit, 3 山田 again that month; errorcheck.uke: 4 検査 一郎, 5 検査 二郎.
+        Assert.Empty(ShowClaim(main, 1))
+        Assert.Equal({"傷病と初再診不一致のためコメント必要"}, ShowClaim(main, 3))
+        Assert.Equal({"初診算定で継続病名あり"}, ShowClaim(main, 4))
+        Assert.Equal({"傷病名の記載漏れ", "初診料漏れの可能性"}, ShowClaim(main, 5))
+    End Sub
+
+    <Fact>
+    Public Sub PointsCrossCheckAndInsurerNumberFireOnlyOnTheWrongClaim()
+        Dim main As Form_Main = RezeptDispTests.OpenStubs("errorcheck.uke")
+        ChecksOff()
+        ModuleMain.CheckFlag = 1 : ModuleMain.CheckTatekei = 1 : ModuleMain.CheckHoken = 1
+
+        Assert.Equal({"保険者番号の誤り", "保険 ( 419 )"}, ShowClaim(main, 1))
+        Assert.Empty(ShowClaim(main, 2))
+        Assert.NotEqual(System.Drawing.Color.Pink, main.lblHOSeikyuTen.BackColor)
+    End Sub
+
+    <Fact>
+    Public Sub ForgottenDiseaseChecksByMonthsAndByWords()
+        Dim main As Form_Main = RezeptDispTests.OpenStubs("errorcheck.uke")
+        ChecksOff()
+        ModuleMain.CheckFlag = 1 : ModuleMain.CheckSyobyo5 = 1 : ModuleMain.CheckSyobyo5Month = 1
+        ' 肺炎の疑い began in the claim month, so not one month before it.
+        Assert.Empty(ShowClaim(main, 1))
+
+        ModuleMain.CheckSyobyo5Month = 0
+        Assert.Equal({"疑い病名消し忘れの可能性(( 5) 肺炎の疑い)(診療開始日:R 8. 6.10)"}, ShowClaim(main, 1))
+
+        ModuleMain.CheckSyobyo5 = 0
+        ModuleMain.CheckSyobyo6 = 1 : ModuleMain.CheckSyobyo6Month = 0
+        ModuleMain.CheckSyobyo6Str = "肺炎 湿疹" : ModuleMain.CheckSyobyo6NotStr = "疑い"
+        Assert.Equal({"病名消し忘れの可能性(( 4) 肺炎)(診療開始日:R 8. 6.10)"}, ShowClaim(main, 1))
+    End Sub
+
+    <Fact>
+    Public Sub ManyDiseasesCountWithOrWithoutUtagai()
+        Dim main As Form_Main = RezeptDispTests.OpenStubs("errorcheck.uke")
+        ChecksOff()
+        ModuleMain.CheckSyobyo9 = 1 : ModuleMain.CheckSyobyo9Gairai = 5
+        Assert.Equal({"病名の多いレセプトです(5件)"}, ShowClaim(main, 1))
+
+        ModuleMain.CheckSyobyo9SOFlag = "0"
+        Assert.Empty(ShowClaim(main, 1))
+    End Sub
+
+    <Fact>
+    Public Sub ErrorListIsRebuiltForEachClaimTheListWalks()
+        ' File > error list walks the claims and writes each one's error list as shown.
+        Dim main As Form_Main = RezeptDispTests.OpenStubs("errorcheck.uke")
+        ChecksOff()
+        ModuleMain.CheckFlag = 1 : ModuleMain.CheckCode = 1 : ModuleMain.CheckSyobyo = 1
+        Assert.Contains("マスタにない(160999910)", ShowClaim(main, 1))
+        Assert.Equal({"傷病名の記載漏れ"}, ShowClaim(main, 2))
+    End Sub
+
+    <Fact>
+    Public Sub OutsideCheckingResultsShowForTheMatchingClaimOnly()
+        Dim main As Form_Main = RezeptDispTests.OpenStubs("shaho.uke", "kokuho.uke")
+        ChecksOff()
+        ModuleMain.SpecialTenkenSystem = 1
+        ModuleMain.SpecialTenkenFilePath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "tenken", "TenkenKekka.csv")
+        CallPrivate(main, "TenkenKekkaUseCheck")
+        Assert.True(main.mnuFileTenkenKekkaOpen.Available)
+        ModuleMain.SpecialTenkenKekkaAreaDisplay = 1
+        CallPrivate(main, "TenkenKekkaRead", 0)
+        Assert.True(main.pnlTenkenKekkaArea.Visible)
+        Assert.Equal(5, main.lsvTenkenKekka.Columns.Count)
+
+        ShowClaim(main, 1)
+        Assert.Equal({"1001", "山田　太郎", "4101", "要確認", "初診料算定時の継続病名を確認"}, main.lsvTenkenKekka.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(x) x.Text).ToArray())
+        Assert.Equal(System.Drawing.Color.LightSalmon, main.pnlTenkenKekkaMain.BackColor)
+        ShowClaim(main, 2)
+        Assert.Equal(0, main.lsvTenkenKekka.Items.Count)
+        ' 佐藤's 国保 inpatient claim: the 社保 row with the same chart number stays out.
+        ShowClaim(main, 4)
+        Assert.Equal("4205", main.lsvTenkenKekka.Items.Cast(Of ListViewItem)().Single().SubItems(2).Text)
+
+        ' The panel's button (and View menu item) hides it to its title bar and shows it again.
+        CallPrivate(main, "btnTenkenKekkaAreaDisplay_Click", main.btnTenkenKekkaDisplay, EventArgs.Empty)
+        Assert.Equal(26, main.pnlTenkenKekkaArea.Height)
+        Assert.Equal("表示", main.btnTenkenKekkaDisplay.Text)
+        CallPrivate(main, "btnTenkenKekkaAreaDisplay_Click", main.btnTenkenKekkaDisplay, EventArgs.Empty)
+        Assert.Equal(ModuleMain.SpecialTenkenKekkaHeight, main.pnlTenkenKekkaArea.Height)
+        Assert.True(main.mnuViewTenkenKekka.Checked)
+        ModuleMain.SpecialTenkenSystem = 0 : ModuleMain.SpecialTenkenFilePath = ""
     End Sub
 
 End Class
