@@ -361,7 +361,7 @@ Partial Public Class Form_Main
 
                 UpdateMode = True
 
-                Process.Start(Start, NetworkFolder)
+                Process.Start(Start, Replace(NetworkFolder, "\", System.IO.Path.DirectorySeparatorChar))
 
                 Me.Close()
             End If

@@ -138,12 +138,12 @@ Public Class Form_MasterSetup
     End Sub
 
     ''' <summary>
-    ''' Process.Start with a web address opens it in the default browser; both link labels share
+    ''' ShellOpen opens the web address in the default browser; both link labels share
     ''' this handler.
     ''' </summary>
     Private Sub lnkIryohoken_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkIryohoken.LinkClicked, lnkIryohoken2.LinkClicked
         Dim hp As String = "https://shinryohoshu.mhlw.go.jp/"
-        System.Diagnostics.Process.Start(hp)
+        ShellOpen(hp)
     End Sub
 
     ''' <summary>
@@ -253,8 +253,8 @@ Public Class Form_MasterSetup
             Else
                 ' No leaves the files where they are and opens both folders in Explorer; the new
                 ' folder is still adopted below.
-                System.Diagnostics.Process.Start(p0)
-                System.Diagnostics.Process.Start(p1)
+                ShellOpen(p0)
+                ShellOpen(p1)
             End If
         End If
         ' Reached on Yes and on No; only Cancel keeps the old folder.

@@ -276,8 +276,8 @@ Partial Public Class Form_RezeptSetup
                     End If
                 Case MsgBoxResult.No
                     'フォルダを開く（手動操作）
-                    Call Process.Start(tmpM)
-                    Call Process.Start(newMst)
+                    Call ShellOpen(tmpM)
+                    Call ShellOpen(newMst)
                 Case MsgBoxResult.Cancel
                     ' Cancel keeps the old folder setting unchanged.
                     Exit Sub
@@ -344,8 +344,8 @@ Partial Public Class Form_RezeptSetup
                     End If
                 Case MsgBoxResult.No
                     'フォルダを開く（手動操作）
-                    Call Process.Start(tmpM)
-                    Call Process.Start(newMst)
+                    Call ShellOpen(tmpM)
+                    Call ShellOpen(newMst)
                 Case MsgBoxResult.Cancel
                     Exit Sub
             End Select
@@ -362,5 +362,9 @@ Partial Public Class Form_RezeptSetup
             '受け入れない
             e.Effect = DragDropEffects.None
         End If
+    End Sub
+    Private Sub Form_RezeptSetup_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
+        'ドロップされたファイルを社保・国保に振り分ける
+        RezeptFileSet(CType(e.Data.GetData(DataFormats.FileDrop, False), String()))
     End Sub
 End Class

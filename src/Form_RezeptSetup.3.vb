@@ -245,4 +245,9 @@ Partial Public Class Form_RezeptSetup
         Next colHeader
 
     End Sub
+
+    '一覧の区分切り替え
+    Private Sub rdiRezeptList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdiRezept.Click, rdiCoding.Click, rdiRezeptListTenken.Click, rdiRezeptListSeikyu.Click, rdiRezeptListSyaho.Click, rdiRezeptListKokuho.Click
+        RezeptListDisp()
+    End Sub
 End Class

@@ -144,11 +144,6 @@ Partial Public Class Form_RezeptSetup
     ''' be registered.
     ''' </summary>
     Private Sub btnRezeptSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRezeptSelect.Click
-        Dim RezeptFiles() As String
-        Dim RezeptFile As String
-        Dim Rezept As String
-        Dim Count As Integer
-
         With OpenFileDialog1
             .Title = "レセプトファイルを選択してください。（複数選択可）"
             .Filter = "レセプトファイル (*.uke;*.dpc)|*.uke;*.dpc|すべてのファイル (*.*)|*.*"
@@ -162,87 +157,96 @@ Partial Public Class Form_RezeptSetup
             '[開く]ボタンをクリックしたとき、
             'ダイアログボックスの戻り値を判定する
             If .ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
-                'OKボタンがクリックされたとき、選択されたファイル名を表示する
-                RezeptFiles = .FileNames
-
-                For Each RezeptFile In RezeptFiles
-                    Rezept = FileCheck(RezeptFile)
-                    Select Case Rezept
-                        Case ""
-                            MsgBox(RezeptFile & vbCrLf & "このファイルはレセプトファイルとして登録することが出来ません。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
-                        Case Is = "1"
-                            ' The loop stops at the first slot holding the same path or at the
-                            ' first empty row. Rows holding registered files are passed over. Each
-                            ' list is expected to hold 20 rows already, which only the month
-                            ' selection creates.
-                            For Count = 0 To 19
-                                If RezeptFile = SelectSPath(Count) Then
-                                    MsgBox(RezeptFile & vbCrLf & "このファイルはすでに選択されているためスキップします。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
-                                    Exit For
-                                ElseIf lsvSyahoList.Items(Count).SubItems(1).Text = "" Then
-                                    ' This keeps the text after the last backslash. For
-                                    ' "C:\a\b.uke", InStrRev gives 5 and the length is 10, so
-                                    ' Mid(s, 6, 5) returns "b.uke". With no backslash, the whole
-                                    ' string is kept.
-                                    lsvSyahoList.Items(Count).SubItems(1).Text = Mid(RezeptFile, InStrRev(RezeptFile, "\") + 1, Len(RezeptFile) - InStrRev(RezeptFile, "\"))
-                                    SelectSPath(Count) = RezeptFile
-                                    Exit For
-                                End If
-                            Next
-                            ' Count reaches 20 only when the loop ran to its end with neither a
-                            ' match nor an empty row. Exit For leaves it below 20.
-                            If Count >= 20 Then MsgBox(RezeptFile & vbCrLf & "このファイルはレセプトファイル登録の上限を超えたため登録することが出来ません。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
-                        Case Is = "2"
-                            For Count = 0 To 19
-                                If RezeptFile = SelectKPath(Count) Then
-                                    MsgBox(RezeptFile & vbCrLf & "このファイルはすでに選択されているためスキップします。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
-                                    Exit For
-                                ElseIf lsvKokuhoList.Items(Count).SubItems(1).Text = "" Then
-                                    lsvKokuhoList.Items(Count).SubItems(1).Text = Mid(RezeptFile, InStrRev(RezeptFile, "\") + 1, Len(RezeptFile) - InStrRev(RezeptFile, "\"))
-
-                                    SelectKPath(Count) = RezeptFile
-
-                                    Exit For
-                                End If
-                            Next
-                            If Count >= 20 Then MsgBox(RezeptFile & vbCrLf & "このファイルはレセプトファイル登録の上限を超えたため登録することが出来ません。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
-                        Case Is = "3"
-                            ' The diagnosis-group lists hold 10 rows, so both this limit and the
-                            ' check after the loop use 10.
-                            For Count = 0 To 9
-                                If RezeptFile = SelectDSPath(Count) Then
-                                    MsgBox(RezeptFile & vbCrLf & "このファイルはすでに選択されているためスキップします。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
-                                    Exit For
-                                ElseIf lsvSyahoDPCList.Items(Count).SubItems(1).Text = "" Then
-                                    lsvSyahoDPCList.Items(Count).SubItems(1).Text = Mid(RezeptFile, InStrRev(RezeptFile, "\") + 1, Len(RezeptFile) - InStrRev(RezeptFile, "\"))
-
-                                    SelectDSPath(Count) = RezeptFile
-
-                                    Exit For
-                                End If
-                            Next
-                            ' Count reaches 10 only when all 10 rows were filled and none matched.
-                            If Count >= 10 Then MsgBox(RezeptFile & vbCrLf & "このファイルはレセプトファイル登録の上限を超えたため登録することが出来ません。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
-                        Case Is = "4"
-                            For Count = 0 To 9
-                                If RezeptFile = SelectDKPath(Count) Then
-                                    MsgBox(RezeptFile & vbCrLf & "このファイルはすでに選択されているためスキップします。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
-                                    Exit For
-                                ElseIf lsvKokuhoDPCList.Items(Count).SubItems(1).Text = "" Then
-                                    lsvKokuhoDPCList.Items(Count).SubItems(1).Text = Mid(RezeptFile, InStrRev(RezeptFile, "\") + 1, Len(RezeptFile) - InStrRev(RezeptFile, "\"))
-
-                                    SelectDKPath(Count) = RezeptFile
-
-                                    Exit For
-                                End If
-                            Next
-                            If Count >= 10 Then MsgBox(RezeptFile & vbCrLf & "このファイルはレセプトファイル登録の上限を超えたため登録することが出来ません。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
-                    End Select
-                Next
+                'OKボタンがクリックされたとき、選択されたファイルを振り分ける
+                RezeptFileSet(.FileNames)
             End If
 
         End With
 
+    End Sub
+
+    ''' <summary>
+    ''' The chosen or dropped files are sorted into the lists by FileCheck.
+    ''' </summary>
+    Private Sub RezeptFileSet(ByVal RezeptFiles() As String)
+        Dim RezeptFile As String
+        Dim Rezept As String
+        Dim Count As Integer
+
+        For Each RezeptFile In RezeptFiles
+            Rezept = FileCheck(RezeptFile)
+            Select Case Rezept
+                Case ""
+                    MsgBox(RezeptFile & vbCrLf & "このファイルはレセプトファイルとして登録することが出来ません。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
+                Case Is = "1"
+                    ' The loop stops at the first slot holding the same path or at the
+                    ' first empty row. Rows holding registered files are passed over. Each
+                    ' list is expected to hold 20 rows already, which only the month
+                    ' selection creates.
+                    For Count = 0 To 19
+                        If RezeptFile = SelectSPath(Count) Then
+                            MsgBox(RezeptFile & vbCrLf & "このファイルはすでに選択されているためスキップします。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
+                            Exit For
+                        ElseIf lsvSyahoList.Items(Count).SubItems(1).Text = "" Then
+                            ' This keeps the text after the last backslash. For
+                            ' "C:\a\b.uke", InStrRev gives 5 and the length is 10, so
+                            ' Mid(s, 6, 5) returns "b.uke". With no backslash, the whole
+                            ' string is kept.
+                            lsvSyahoList.Items(Count).SubItems(1).Text = Mid(RezeptFile, InStrRev(RezeptFile, "\") + 1, Len(RezeptFile) - InStrRev(RezeptFile, "\"))
+                            SelectSPath(Count) = RezeptFile
+                            Exit For
+                        End If
+                    Next
+                    ' Count reaches 20 only when the loop ran to its end with neither a
+                    ' match nor an empty row. Exit For leaves it below 20.
+                    If Count >= 20 Then MsgBox(RezeptFile & vbCrLf & "このファイルはレセプトファイル登録の上限を超えたため登録することが出来ません。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
+                Case Is = "2"
+                    For Count = 0 To 19
+                        If RezeptFile = SelectKPath(Count) Then
+                            MsgBox(RezeptFile & vbCrLf & "このファイルはすでに選択されているためスキップします。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
+                            Exit For
+                        ElseIf lsvKokuhoList.Items(Count).SubItems(1).Text = "" Then
+                            lsvKokuhoList.Items(Count).SubItems(1).Text = Mid(RezeptFile, InStrRev(RezeptFile, "\") + 1, Len(RezeptFile) - InStrRev(RezeptFile, "\"))
+
+                            SelectKPath(Count) = RezeptFile
+
+                            Exit For
+                        End If
+                    Next
+                    If Count >= 20 Then MsgBox(RezeptFile & vbCrLf & "このファイルはレセプトファイル登録の上限を超えたため登録することが出来ません。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
+                Case Is = "3"
+                    ' The diagnosis-group lists hold 10 rows, so both this limit and the
+                    ' check after the loop use 10.
+                    For Count = 0 To 9
+                        If RezeptFile = SelectDSPath(Count) Then
+                            MsgBox(RezeptFile & vbCrLf & "このファイルはすでに選択されているためスキップします。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
+                            Exit For
+                        ElseIf lsvSyahoDPCList.Items(Count).SubItems(1).Text = "" Then
+                            lsvSyahoDPCList.Items(Count).SubItems(1).Text = Mid(RezeptFile, InStrRev(RezeptFile, "\") + 1, Len(RezeptFile) - InStrRev(RezeptFile, "\"))
+
+                            SelectDSPath(Count) = RezeptFile
+
+                            Exit For
+                        End If
+                    Next
+                    ' Count reaches 10 only when all 10 rows were filled and none matched.
+                    If Count >= 10 Then MsgBox(RezeptFile & vbCrLf & "このファイルはレセプトファイル登録の上限を超えたため登録することが出来ません。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
+                Case Is = "4"
+                    For Count = 0 To 9
+                        If RezeptFile = SelectDKPath(Count) Then
+                            MsgBox(RezeptFile & vbCrLf & "このファイルはすでに選択されているためスキップします。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
+                            Exit For
+                        ElseIf lsvKokuhoDPCList.Items(Count).SubItems(1).Text = "" Then
+                            lsvKokuhoDPCList.Items(Count).SubItems(1).Text = Mid(RezeptFile, InStrRev(RezeptFile, "\") + 1, Len(RezeptFile) - InStrRev(RezeptFile, "\"))
+
+                            SelectDKPath(Count) = RezeptFile
+
+                            Exit For
+                        End If
+                    Next
+                    If Count >= 10 Then MsgBox(RezeptFile & vbCrLf & "このファイルはレセプトファイル登録の上限を超えたため登録することが出来ません。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "レセプトファイル設定")
+            End Select
+        Next
     End Sub
 
 End Class

@@ -161,7 +161,7 @@ Partial Public Class Form_SpecialSetup
     End Sub
 
     Private Sub lnkHomeUrl_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkHomeUrl.LinkClicked
-        System.Diagnostics.Process.Start("http://maker-home.example/")
+        ShellOpen("http://maker-home.example/")
 
     End Sub
 
@@ -223,7 +223,7 @@ Partial Public Class Form_SpecialSetup
         End If
     End Sub
 
-    Private Sub chkIDPlace_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkIDPlace_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkIDPlace.CheckedChanged
         If chkIDPlace.Checked = True Then
             nudIDPlaceSt.Enabled = True
             nudIDPlaceEd.Enabled = True
@@ -233,7 +233,7 @@ Partial Public Class Form_SpecialSetup
         End If
     End Sub
 
-    Private Sub nudIDPlaceSt_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudIDPlaceSt_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudIDPlaceSt.ValueChanged
         ' The start and end digit positions stay ordered (start <= end) and within 1..20. Moving
         ' one past the other drags the other along, which fires that control's own handler.
         If nudIDPlaceSt.Value > nudIDPlaceEd.Value Then nudIDPlaceEd.Value = nudIDPlaceSt.Value
@@ -241,7 +241,7 @@ Partial Public Class Form_SpecialSetup
         If nudIDPlaceSt.Value > 20 Then nudIDPlaceSt.Value = 20
     End Sub
 
-    Private Sub nudIDPlaceEd_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudIDPlaceEd_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudIDPlaceEd.ValueChanged
         If nudIDPlaceSt.Value > nudIDPlaceEd.Value Then nudIDPlaceSt.Value = nudIDPlaceEd.Value
         If nudIDPlaceEd.Value < 1 Then nudIDPlaceEd.Value = 1
         If nudIDPlaceEd.Value > 20 Then nudIDPlaceEd.Value = 20

@@ -131,6 +131,19 @@ Module ModuleTools
     End Function
 
     '**************************************************************************
+    '* Name   : Sub ShellOpen
+    '* Action : URL・フォルダを既定のプログラムで開く
+    '* Comment: Mono の Process.Start は URL・フォルダを開けないため、xdg-open に渡す
+    '**************************************************************************
+    Public Sub ShellOpen(ByVal Target As String)
+        Try
+            Process.Start(Target)
+        Catch ex As System.ComponentModel.Win32Exception
+            Process.Start("xdg-open", """" & Replace(Target, "\", "/") & """")
+        End Try
+    End Sub
+
+    '**************************************************************************
     '* Name   : Function SpaceStr
     '* Action : 文字列を指定長さ(Keta)となるようにスペース(空白)を補う
     '* Env.   : Normal Module
