@@ -224,11 +224,11 @@ Public Class Form_RezeptSelect
 
         For idx = 0 To lsvTenkenList.SelectedItems.Count - 1
             If rdiTenkenSyubetuSK.Checked = True Or rdiTenkenSyubetuS.Checked = True Then
-                TenkenSKCNT = TenkenSKCNT + CInt(lsvTenkenList.SelectedItems.Item(idx).SubItems.Item(1).Text)
+                TenkenSKCNT = TenkenSKCNT + CInt(StrConv(lsvTenkenList.SelectedItems.Item(idx).SubItems.Item(1).Text, vbNarrow))
             End If
 
             If rdiTenkenSyubetuSK.Checked = True Or rdiTenkenSyubetuK.Checked = True Then
-                TenkenKCNT = TenkenKCNT + CInt(lsvTenkenList.SelectedItems.Item(idx).SubItems.Item(2).Text)
+                TenkenKCNT = TenkenKCNT + CInt(StrConv(lsvTenkenList.SelectedItems.Item(idx).SubItems.Item(2).Text, vbNarrow))
             End If
         Next
 
@@ -268,7 +268,7 @@ Public Class Form_RezeptSelect
                 Next
 
                 ' 点検用（ 請求分）
-                If SeikyuRezeptDS(0, 0) <> "" Then
+                If TenkenRezeptDS(0, 0) <> "" Then
                     For jdx = 1 To 10
                         If TenkenRezeptDS(lsvTenkenList.SelectedIndices(idx), jdx) <> "" And _
                             (rdiTenkenSyubetuSK.Checked = True Or rdiTenkenSyubetuS.Checked = True) Then      ' 2017/01/26
@@ -296,7 +296,7 @@ Public Class Form_RezeptSelect
                 Next
 
                 ' 点検用（ 請求分）
-                If SeikyuRezeptDS(0, 0) <> "" Then
+                If TenkenRezeptDS(0, 0) <> "" Then
                     For jdx = 1 To 10
                         If TenkenRezeptDS(lsvTenkenList.SelectedIndices(idx), jdx) <> "" And _
                             (rdiTenkenSyubetuSK.Checked = True Or rdiTenkenSyubetuS.Checked = True) Then      ' 2017/01/26
@@ -315,7 +315,7 @@ Public Class Form_RezeptSelect
                 Next
 
                 ' 点検用（ 請求分）
-                If SeikyuRezeptDK(0, 0) <> "" Then
+                If TenkenRezeptDK(0, 0) <> "" Then
                     For jdx = 1 To 10
                         If TenkenRezeptDK(lsvTenkenList.SelectedIndices(idx), jdx) <> "" And _
                             (rdiTenkenSyubetuSK.Checked = True Or rdiTenkenSyubetuK.Checked = True) Then      ' 2017/01/26
@@ -378,11 +378,11 @@ Public Class Form_RezeptSelect
                 MonthPath = CStr(Year) & ZeroStr(Month, 2) & ZeroStr(Month2, 2)
             End If
 
-            ' Codes are compared as integers below, so a Year 5 start month with a year part below
-            ' 20 is moved under prefix 4, with the year part raised by 30. Example: Year 5, Month
-            ' 1, Month2 2 and three months give 50011 above, which becomes 43011 here and so sorts
-            ' below any 5xxxx end.
-            If Year = 5 And (Month * 100 + Month2) < 2001 Then
+            ' Codes are compared as integers below, so a Year 5 start month before 1/05 (the first
+            ' Year 5 month) is moved under prefix 4, with the year part raised by 30. Example: Year
+            ' 5, Month 1, Month2 2 and three months give 50011 above, which becomes 43011 here and
+            ' so sorts below any 5xxxx end.
+            If Year = 5 And (Month * 100 + Month2) < 105 Then
                 MonthPath = "4" & ZeroStr(Month + 30, 2) & ZeroStr(Month2, 2)
             End If
 
@@ -501,11 +501,11 @@ Public Class Form_RezeptSelect
         ' were clicked.
         For idx = 0 To lsvSeikyuList.SelectedItems.Count - 1
             If rdiSeikyuSyubetuSK.Checked = True Or rdiSeikyuSyubetuS.Checked = True Then
-                SeikyuSKCNT = SeikyuSKCNT + CInt(lsvSeikyuList.SelectedItems.Item(idx).SubItems.Item(1).Text)
+                SeikyuSKCNT = SeikyuSKCNT + CInt(StrConv(lsvSeikyuList.SelectedItems.Item(idx).SubItems.Item(1).Text, vbNarrow))
             End If
 
             If rdiSeikyuSyubetuSK.Checked = True Or rdiSeikyuSyubetuK.Checked = True Then
-                SeikyuKCNT = SeikyuKCNT + CInt(lsvSeikyuList.SelectedItems.Item(idx).SubItems.Item(2).Text)    ' 03/02/13修正
+                SeikyuKCNT = SeikyuKCNT + CInt(StrConv(lsvSeikyuList.SelectedItems.Item(idx).SubItems.Item(2).Text, vbNarrow))    ' 03/02/13修正
             End If
         Next
 
@@ -620,11 +620,11 @@ Public Class Form_RezeptSelect
         ' count.
         For idx = 0 To lsvSeikyuSList.Items.Count - 1
             If lsvSeikyuSList.Items(idx).Selected = True Then
-                SeikyuSCNT = SeikyuSCNT + CInt(lsvSeikyuSList.Items(idx).SubItems(1).Text)
+                SeikyuSCNT = SeikyuSCNT + CInt(StrConv(lsvSeikyuSList.Items(idx).SubItems(1).Text, vbNarrow))
             End If
 
             If lsvSeikyuKList.Items(idx).Selected = True Then
-                SeikyuKCNT = SeikyuKCNT + CInt(lsvSeikyuKList.Items(idx).SubItems(1).Text)   ' 03/02/13 修正
+                SeikyuKCNT = SeikyuKCNT + CInt(StrConv(lsvSeikyuKList.Items(idx).SubItems(1).Text, vbNarrow))   ' 03/02/13 修正
             End If
         Next
 
