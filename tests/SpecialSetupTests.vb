@@ -41,6 +41,8 @@ Public Class SpecialSetupTests
             Assert.Contains("SpecialIDPlaceSt = 3", File.ReadAllText(ini))
         Finally
             Restore(ini, kept)
+            ' Chart numbers of the other tests are read whole.
+            ModuleMain.SpecialIDPlace = 0
         End Try
     End Sub
 
