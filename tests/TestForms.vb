@@ -10,7 +10,7 @@ Friend Module TestForms
     Friend Function MainForm() As ERezept2.Form_Main
         Dim main As ERezept2.Form_Main = ERezept2.My.MyProject.Forms.Form_Main
         If Not main.Visible Then
-            ERezept2.ModuleMain.ProcPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c)
+            ERezept2.ModuleMain.ProcPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
             main.Show()
             Application.DoEvents()
         End If
