@@ -23,8 +23,7 @@ Public Class ErrorCheckTests
 
     ''' <summary>Shows claim n the way typing its number and Enter does.</summary>
     Private Shared Function ShowClaim(main As Form_Main, n As Integer) As String()
-        main.txtDispRezeptNow.Text = CStr(n)
-        CallPrivate(main, "txtDispRezeptNow_KeyPress", main.txtDispRezeptNow, New KeyPressEventArgs(ChrW(13)))
+        RezeptDispTests.JumpTo(main, n)
         Return main.lsvError.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(4).Text).ToArray()
     End Function
 

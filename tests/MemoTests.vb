@@ -71,12 +71,6 @@ Public Class MemoTests
 
     Private Shared ReadOnly Dir As String = AppDomain.CurrentDomain.BaseDirectory
 
-    ''' <summary>Goes to claim no as typing its number and Enter does.</summary>
-    Private Shared Sub JumpTo(ByVal main As Form_Main, ByVal no As Integer)
-        main.txtDispRezeptNow.Text = CStr(no)
-        CallPrivate(main, "txtDispRezeptNow_KeyPress", main.txtDispRezeptNow, New KeyPressEventArgs(ChrW(13)))
-    End Sub
-
     Private Shared Function Memos() As String()
         Return Enumerable.Range(0, ModuleMain.RezeptMax).Select(Function(i) "" & ModuleMain.RezeptInfo(i, 25)).ToArray()
     End Function
@@ -87,11 +81,11 @@ Public Class MemoTests
         ModuleMain.SpecialMemoReturn = 0
         Dim csv As String = Path.Combine(Dir, "memolist.csv")
         File.Delete(csv)
-        JumpTo(main, 2)
+        RezeptDispTests.JumpTo(main, 2)
         main.txtMemo.Text = "再審査" & vbLf & "点数確認"
-        JumpTo(main, 4)
+        RezeptDispTests.JumpTo(main, 4)
         main.txtMemo.Text = "病名漏れ"
-        JumpTo(main, 1)
+        RezeptDispTests.JumpTo(main, 1)
         Dim saved() As String = Memos()
         Assert.Equal({"", "再審査::点数確認", "", "病名漏れ", ""}, saved)
 
@@ -107,7 +101,7 @@ Public Class MemoTests
     <Fact>
     Public Sub ClaimListHasARowPerClaimDetailAndRefusesAnUkeName()
         Dim main As Form_Main = RezeptDispTests.OpenStubs("shaho.uke", "kokuho.uke")
-        JumpTo(main, 2)
+        RezeptDispTests.JumpTo(main, 2)
         Dim csv As String = Path.Combine(Dir, "claimlist.csv")
         File.Delete(csv)
         Dim refused = Answering(Sub() CallPrivate(main, "mnuFileRezeptListSave_Click", main, EventArgs.Empty), MsgBoxResult.Yes, Path.Combine(Dir, "claimlist.uke"), MsgBoxResult.Ok)
@@ -144,7 +138,7 @@ Public Class MemoTests
         CallPrivate(main, "FilterSetRun")
         Dim release As Action = Sub() CallPrivate(main, "mnuFindFilterRelease_Click", main, EventArgs.Empty)
         Try
-            JumpTo(main, 2)
+            RezeptDispTests.JumpTo(main, 2)
             main.txtMemo.Text = "返戻,再請求"
             CallPrivate(main, "mnuEditTenken_Click", main, EventArgs.Empty)
             Answering(Sub() CallPrivate(main, "mnuFileCheckSuspend_Click", main, EventArgs.Empty), MsgBoxResult.Yes, MsgBoxResult.Ok)
@@ -152,7 +146,7 @@ Public Class MemoTests
             Answering(release, MsgBoxResult.Yes)
             main.txtMemo.Text = "別のメモ"
             CallPrivate(main, "mnuEditTenken_Click", main, EventArgs.Empty)
-            JumpTo(main, 4)
+            RezeptDispTests.JumpTo(main, 4)
             Assert.Equal("0", ModuleMain.RezeptInfo(1, 29))
 
             Answering(Sub() CallPrivate(main, "mnuFileCheckResume_Click", main, EventArgs.Empty), MsgBoxResult.Yes, MsgBoxResult.Yes, MsgBoxResult.Ok)

@@ -59,7 +59,7 @@ Public Class RezeptDispTests
         Return l
     End Function
 
-    Private Shared Sub JumpTo(main As Form_Main, no As Integer)
+    Friend Shared Sub JumpTo(main As Form_Main, no As Integer)
         main.txtDispRezeptNow.Text = CStr(no)
         CallPrivate(main, "txtDispRezeptNow_KeyPress", main.txtDispRezeptNow, New KeyPressEventArgs(ChrW(13)))
     End Sub
