@@ -110,6 +110,10 @@ Partial Public Class Form_Main
                     MsgBox("レセプトファイルの読み込みに失敗しました。" & ControlChars.CrLf & _
                           "指定された " & tmpPath & _
                         " は正しいレセプトファイルではありません。", MsgBoxStyle.Exclamation, "レセプトファイル読み込み")
+                    stsStatusStr.Text = ""
+                    stsProcess.Value = 0
+                    Me.Cursor = Cursors.Default
+                    Exit Sub
                 Else
                     ' The three arrays are parallel, indexed by RezeptInfoCnt, and always keep one
                     ' spare slot past the last entry.

@@ -75,6 +75,19 @@ Public Class RezeptDispTests
     End Sub
 
     <Fact>
+    Public Sub NotAClaimFileIsRefusedAndAClaimFileOpensAfterIt()
+        Dim main As Form_Main = OpenStubs("kokuho.uke")
+        Dim bad As String = Path.Combine(Path.GetTempPath(), "bad.uke")
+        File.Copy(Path.Combine(Dir, "DPC2026B.csv"), bad, True)
+        Dim open As Action = Sub() CallPrivate(main, "mnuFileRezeptOpen_Click", main, EventArgs.Empty)
+        Assert.Contains("は正しいレセプトファイルではありません。", Answering(open, bad, MsgBoxResult.Ok).Single())
+        Assert.Equal("", main.stsStatusStr.Text)
+        Answering(open, Path.Combine(Dir, "rezept", "shaho.uke"))
+        Assert.Equal(3, ModuleMain.RezeptMax)
+        Assert.Equal("山田　太郎", main.lblName.Text)
+    End Sub
+
+    <Fact>
     Public Sub OutpatientClaimShowsHeaderDiseasesRemarksAndPoints()
         Dim main As Form_Main = OpenStubs("shaho.uke")
         Assert.Equal("山田　太郎", main.lblName.Text)
