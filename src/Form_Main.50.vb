@@ -579,6 +579,12 @@ Partial Public Class Form_Main
             ' rows are written.
             FilterName = ""
 
+            'フィルタを外す
+            FilterClear()
+            For ctr As Integer = 0 To UBound(RezeptInfo) - 1
+                RezeptInfo(ctr, 4) = "1"
+            Next
+
             '入力内容をバックアップ
             Call JyuranInfoGet()
 
@@ -616,6 +622,12 @@ Partial Public Class Form_Main
         Catch ex As Exception
             '処理を中断し、フィルタ表示を解除
             FilterName = ""
+
+            'フィルタを外す
+            FilterClear()
+            For ctr As Integer = 0 To UBound(RezeptInfo) - 1
+                RezeptInfo(ctr, 4) = "1"
+            Next
 
             '入力内容をバックアップ
             Call JyuranInfoGet()

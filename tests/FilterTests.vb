@@ -170,6 +170,28 @@ Public Class FilterTests
     End Sub
 
     <Fact>
+    Public Sub BatchFilterListWritesEachFiltersRowsAndShowsAllClaimsAfter()
+        Dim main As Form_Main = RezeptDispTests.OpenStubs("shaho.uke", "kokuho.uke")
+        Dim tmp As String = Path.GetTempPath()
+        File.WriteAllLines(Path.Combine(tmp, "再診.fst"), {"FilterContents1 = 診療,112007410,,,,,,,,"})
+        File.WriteAllLines(Path.Combine(tmp, "去痰.fst"), {"FilterContents1 = 医薬,620004110,,,,,,,,"})
+        Dim csv As String = Path.Combine(tmp, "batch.csv")
+        File.Delete(csv)
+
+        Dim texts = Answering(Sub() CallPrivate(main, "mnuFileFilterListBatchSave_Click", main, EventArgs.Empty),
+                              MsgBoxResult.Yes, """" & tmp & "再診.fst"" """ & tmp & "去痰.fst""", csv, MsgBoxResult.Ok)
+
+        Assert.StartsWith("フィルタリストを ", texts.Last())
+        Dim rows() As String = File.ReadAllLines(csv)
+        Dim nameColumn As Integer = Array.IndexOf(rows(0).Split(","c), "フィルタ条件名")
+        ' 再診料: both 山田 claims and 高橋; カルボシステイン: the first 山田 claim and 高橋.
+        Assert.Equal({"再診:1", "再診:3", "再診:5", "去痰:1", "去痰:5"}, rows.Skip(1).Select(Function(r) r.Split(","c)(nameColumn) & ":" & r.Split(","c)(1)))
+        Assert.Equal("0,1,2,3,4", Shown())
+        Assert.False(main.btnReleaseFilterSet.Enabled)
+        Assert.Equal("", ModuleMain.FilterName)
+    End Sub
+
+    <Fact>
     Public Sub OrAndUnmatchDecideAGroup()
         ' 再診料 and カルボシステイン: 山田 (0) and 高橋 (4) have both, the second 山田 (2) only 再診料.
         Dim rows() As String = {"FilterContents1 = 診療,112007410,,,,,,,,", "FilterContents1 = 医薬,620004110,,,,,,,,"}
