@@ -149,6 +149,7 @@ Partial Public Class Form_RezeptSetup
         '診療年月(年・月)を現在に設定
         Me.nudYear.Value = VB.DateAndTime.Year(VB.Now)
         Me.nudMonth.Value = VB.DateAndTime.Month(VB.Now)
+        RezeptFileClear()
     End Sub
     '閉じるボタンクリック
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

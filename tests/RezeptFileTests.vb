@@ -54,6 +54,43 @@ Public Class RezeptFileTests
         End Using
     End Sub
 
+    ''' <summary>Registers the dropped claim file for 2026/05, check (点検用) or billed (請求済), in a newly opened setup form.</summary>
+    Private Shared Sub RegisterMay(ByVal file As String, ByVal billed As Boolean)
+        Using setup As New Form_RezeptSetup()
+            setup.Show()
+            setup.rdiRegistSyubetuSeikyu.Checked = billed
+            setup.rdiRegistSyubetuTenken.Checked = Not billed
+            Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, {Dir & "rezept/" & file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+            CallPrivate(setup, "Form_RezeptSetup_DragDrop", setup, drop)
+            setup.nudYear.Value = 2026
+            setup.nudMonth.Value = 5
+            Answering(AddressOf setup.btnRezeptFileRegist.PerformClick, MsgBoxResult.Yes)
+            setup.btnClose.PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BilledFileRegistersInAFormOpenedAfterACheckFile()
+        MainForm()
+        ReDim ModuleMain.TenkenRezeptS(0, 21) : ReDim ModuleMain.TenkenRezeptK(0, 21)
+        ReDim ModuleMain.TenkenRezeptDS(0, 11) : ReDim ModuleMain.TenkenRezeptDK(0, 11)
+        ReDim ModuleMain.SeikyuRezeptS(0, 21) : ReDim ModuleMain.SeikyuRezeptK(0, 21)
+        ReDim ModuleMain.SeikyuRezeptDS(0, 11) : ReDim ModuleMain.SeikyuRezeptDK(0, 11)
+        Dim store As String = Path.Combine(Path.GetTempPath(), "ERezept2Store")
+        If Directory.Exists(store) Then Directory.Delete(store, True)
+        Directory.CreateDirectory(store & "/check")
+        Directory.CreateDirectory(store & "/billed")
+        ModuleMain.TenkenRezeptFolder = store & "/check\"
+        ModuleMain.SeikyuRezeptFolder = store & "/billed\"
+
+        RegisterMay("shaho.uke", False)
+        RegisterMay("errorcheck.uke", True)
+
+        Assert.Equal("50805", ModuleMain.SeikyuRezeptS(0, 0))
+        Assert.Equal("202605_S_S01.uke", ModuleMain.SeikyuRezeptS(0, 1))
+        Assert.Equal(File.ReadAllText(Dir & "rezept/errorcheck.uke"), File.ReadAllText(store & "/billed/202605_S_S01.uke"))
+    End Sub
+
     <Fact>
     Public Sub ListSwitchesShowTheChosenStoreInsurerAndKind()
         MainForm()
