@@ -46,6 +46,18 @@ Public Class FindTests
     End Sub
 
     <Fact>
+    Public Sub TextSearchMarksTheShownClaimsMatchingRows()
+        Dim main As Form_Main = RezeptDispTests.OpenStubs("shaho.uke")
+        Dim search As Action = Sub() CallPrivate(main, "mnuFindSearch_Click", main, EventArgs.Empty)
+        ' Half-width and lower case find ロキソプロフェンＮａ錠 in the remarks, and nothing else.
+        Assert.Empty(Answering(search, "ﾛｷｿﾌﾟﾛﾌｪﾝna"))
+        Dim marked = main.lsvTekiyo.Items.Cast(Of ListViewItem)().Where(Function(r) r.BackColor = Drawing.Color.Plum).Select(Function(r) r.SubItems(5).Text)
+        Assert.Equal({"ロキソプロフェンＮａ錠６０ｍｇ　３錠"}, marked)
+        Assert.DoesNotContain(main.lsvSyobyo.Items.Cast(Of ListViewItem)(), Function(r) r.BackColor = Drawing.Color.Plum)
+        Assert.Equal({"該当文字列は見つかりませんでした。"}, Answering(search, "インスリン", MsgBoxResult.Ok))
+    End Sub
+
+    <Fact>
     Public Sub CodeFinderFindsInTheMastersTheShownClaimLoaded()
         RezeptDispTests.OpenStubs("shaho.uke")
         Dim f As New Form_CodeFinder

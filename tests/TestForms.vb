@@ -26,9 +26,10 @@ Friend Module TestForms
 
     ''' <summary>
     ''' Runs a menu handler as a user at the screen answers its dialogs: each MsgBox takes the next
-    ''' answer (a MsgBoxResult) and each file dialog the next file name, typed into its name box and
-    ''' confirmed. A timer finds the dialog inside its modal loop. A dialog with no answer left is
-    ''' closed with No (or cancelled) and the test fails. Returns the texts of the message boxes.
+    ''' answer (a MsgBoxResult) and each file dialog or InputBox the next string, typed into its
+    ''' name or text box and confirmed. A timer finds the dialog inside its modal loop. A dialog with
+    ''' no answer left is closed with No (or cancelled) and the test fails. Returns the texts of the
+    ''' message boxes.
     ''' </summary>
     Friend Function Answering(ByVal run As Action, ByVal ParamArray answers() As Object) As List(Of String)
         Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
@@ -53,6 +54,10 @@ Friend Module TestForms
                     DirectCast(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(owner), ComboBox).Text = CStr(left.Dequeue())
                     ' Clicked after this Tick returns, so the timer goes on answering a box the click opens.
                     dialog.BeginInvoke(New Action(AddressOf DirectCast(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(owner), Button).PerformClick))
+                ElseIf dialog.Controls.OfType(Of TextBox)().Count = 1 AndAlso left.Count <> 0 AndAlso TypeOf left.Peek() Is String Then
+                    ' An InputBox: its one text box takes the answer, then OK.
+                    dialog.Controls.OfType(Of TextBox)().Single().Text = CStr(left.Dequeue())
+                    dialog.DialogResult = DialogResult.OK
                 ElseIf dialog.GetType().Name = "MessageBoxForm" Then
                     texts.Add(CStr(dialog.GetType().GetField("msgbox_text", flags).GetValue(dialog)))
                     If left.Count <> 0 AndAlso TypeOf left.Peek() Is MsgBoxResult Then
