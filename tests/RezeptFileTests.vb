@@ -72,10 +72,7 @@ Public Class RezeptFileTests
     <Fact>
     Public Sub BilledFileRegistersInAFormOpenedAfterACheckFile()
         MainForm()
-        ReDim ModuleMain.TenkenRezeptS(0, 21) : ReDim ModuleMain.TenkenRezeptK(0, 21)
-        ReDim ModuleMain.TenkenRezeptDS(0, 11) : ReDim ModuleMain.TenkenRezeptDK(0, 11)
-        ReDim ModuleMain.SeikyuRezeptS(0, 21) : ReDim ModuleMain.SeikyuRezeptK(0, 21)
-        ReDim ModuleMain.SeikyuRezeptDS(0, 11) : ReDim ModuleMain.SeikyuRezeptDK(0, 11)
+        OneCheckMonth()
         Dim store As String = Path.Combine(Path.GetTempPath(), "ERezept2Store")
         If Directory.Exists(store) Then Directory.Delete(store, True)
         Directory.CreateDirectory(store & "/check")
