@@ -90,7 +90,7 @@ Partial Public Class Form_Main
 		lblG140K2.Text = SpaceStr(G140TenKei(2), 7, 0, True)
 
 		' 在宅中心静脈栄養法指導管理料
-		If DispG120Ten Then
+		If DispG142Ten Then
             lblG142HO.Text = SpaceStr(G142Ten, 6, 0, True) &  " × " & SpaceStr(G142Kai, 4, 0, True) &  " 回 " & SpaceStr(G142TenKei(0), 7, 0, True)
 		Else
             lblG142HO.Text = " × " & SpaceStr(G142Kai, 4, 0, True) &  " 回 " & SpaceStr(G142TenKei(0), 7, 0, True)
@@ -153,7 +153,7 @@ Partial Public Class Form_Main
 		lblG230K2.Text = SpaceStr(G230TenKei(2), 7, 0, True)
 
 		'CT撮影の計算
-        If DispG210CTen Then
+        If DispG230CTen Then
             lblG230CHO.Text = SpaceStr(G230CTen, 6, 0, True) &  " × " & SpaceStr(G230CKai, 4, 0, True) &  " 回 " & SpaceStr(G230CTenKei(0), 7, 0, True)
         Else
             lblG230CHO.Text = " × " & SpaceStr(G230CKai, 4, 0, True) & " 回 " & SpaceStr(G230CTenKei(0), 7, 0, True)
