@@ -498,6 +498,11 @@ Partial Public Class Form_Main
                     MsgBox("DPCコーディングファイルの読み込みに失敗しました。" & vbCrLf & _
                     "指定された " & FPathData & " は正しいDPCコーディングファイルではありません。", _
                     MsgBoxStyle.Exclamation, "レセプトファイル読み込み")
+                    '画面表示を元に戻す。
+                    stsStatusStr.Text = ""
+                    Cursor = Cursors.Default
+
+                    Return False
                 Else
                     ' These tables always keep one slot beyond the last recorded file.
                     ReDim Preserve CodingInfoPath(CodingCnt + 1)
