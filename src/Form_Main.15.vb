@@ -333,7 +333,7 @@ Partial Public Class Form_Main
 				If WDate <> WArray(1) Then
 					WJyunjyo = WArray(3)
 					Buf2 = ZeroStr(CStr(CInt(WArray(3))), 2, 0)
-					WDate = SEItoWA(WArray(1))
+					WDate = WArray(1)
 					
 					lsvTekiyo.Items.Add(New System.Windows.Forms.ListViewItem(""))
 					lsvTekiyo.Items.Item(lsvTekiyo.Items.Count - 1).SubItems.Add("")
