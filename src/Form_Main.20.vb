@@ -510,7 +510,7 @@ Partial Public Class Form_Main
                     TmpKey = "救重イ"
                 ElseIf InStr(MName, "重症患者対応体制強化加算（４") >= 1 Then
                     TmpKey = "救重ロ"
-                ElseIf InStr(MName, "重症患者対応体制強化加算（８）") >= 1 Then
+                ElseIf InStr(MName, "重症患者対応体制強化加算（８") >= 1 Then
                     TmpKey = "救重ハ"
                 End If
             Case "A301" '特定集中治療室管理料
