@@ -739,7 +739,7 @@ Partial Public Class Form_Main
             Case 190136610, 190136710
                 strKMei = "摂障"
 
-            Case 10191510, 190191410
+            Case 190191510, 190191410
                 strKMei = "がん診"
 
             Case 190191610
