@@ -677,7 +677,7 @@ Partial Public Class Form_Main
                 KeyStr = "重アル"
             Case 190136610, 190136710 '摂障
                 KeyStr = "摂障"
-            Case 10191510, 190191410  'がん診
+            Case 190191510, 190191410  'がん診
                 KeyStr = "がん診"
             Case 190191610 '小児がん
                 KeyStr = "小児がん"
