@@ -483,7 +483,7 @@ Partial Public Class Form_Main
             Case 190136610, 190136710
                 StrKijyun = "摂障"
                 'がん性疼痛看護指導料								
-            Case 10191510, 190191410
+            Case 190191510, 190191410
                 StrKijyun = "がん診"
             Case 190191610
                 StrKijyun = "小児がん"
