@@ -361,7 +361,7 @@ Partial Public Class Form_Main
 
                         lsvTekiyo.Items(lsvTekiyo.Items.Count - 1).BackColor = Color.Pink
 
-                        Call ErrMsgOut("コード誤り", "医薬ｺﾒﾝﾄ", SyukeiCode, ZeroStr(SyukeiCodeNo, 2), "マスタにない(" & buf_id(3) & ")")
+                        Call ErrMsgOut("コード誤り", "医薬ｺﾒﾝﾄ", SyukeiCode, ZeroStr(SyukeiCodeNo, 2), "マスタにない(" & buf_id(7) & ")")
 
                     End If
 
@@ -387,7 +387,7 @@ Partial Public Class Form_Main
 
                         lsvTekiyo.Items(lsvTekiyo.Items.Count - 1).BackColor = Color.Pink
 
-                        Call ErrMsgOut("コード誤り", "医薬ｺﾒﾝﾄ", SyukeiCode, ZeroStr(SyukeiCodeNo, 2), "マスタにない(" & buf_id(3) & ")")
+                        Call ErrMsgOut("コード誤り", "医薬ｺﾒﾝﾄ", SyukeiCode, ZeroStr(SyukeiCodeNo, 2), "マスタにない(" & buf_id(9) & ")")
 
                     End If
 
@@ -413,7 +413,7 @@ Partial Public Class Form_Main
 
                         lsvTekiyo.Items(lsvTekiyo.Items.Count - 1).BackColor = Color.Pink
 
-                        Call ErrMsgOut("コード誤り", "医薬ｺﾒﾝﾄ", SyukeiCode, ZeroStr(SyukeiCodeNo, 2), "マスタにない(" & buf_id(3) & ")")
+                        Call ErrMsgOut("コード誤り", "医薬ｺﾒﾝﾄ", SyukeiCode, ZeroStr(SyukeiCodeNo, 2), "マスタにない(" & buf_id(11) & ")")
 
                     End If
 
