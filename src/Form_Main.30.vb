@@ -167,8 +167,8 @@ Partial Public Class Form_Main
         '傷病名のエラー着色
         If CheckCode = 1 Then
             ' This search finds the "？" prefix set for unknown codes and unknown categories, and
-            ' it looks only at the text of the last list item.
-            If InStr(lsvDPCKiso.Items(lsvDPCKiso.Items.Count - 1).Text, "？") >= 1 And CheckCode = 1 Then
+            ' it looks at the name for categories 01 and 02, otherwise at the last list item.
+            If InStr(If(CData(5) = "01" Or CData(5) = "02", strSBName, lsvDPCKiso.Items(lsvDPCKiso.Items.Count - 1).Text), "？") >= 1 And CheckCode = 1 Then
                 Select Case CData(5)
                     Case "01"
                         lblDPCSyobyoName.BackColor = Color.Pink
@@ -297,22 +297,22 @@ Partial Public Class Form_Main
                     End If
                 Case 2
                     lsvDPCKiso.Items.Add("重症度等　：" & Mid(CData(11), 1, 20))
-                    lsvDPCKiso.Items.Add("　　　　　　" & Mid(CData(11), 21, Len(CData(11)) - 20))
+                    lsvDPCKiso.Items.Add("　　　　　　" & Mid(CData(11), 21, 20))
                     If Len(CData(11)) > 40 Then
                         lsvDPCKiso.Items.Add("　　　　　　" & Mid(CData(11), 41, Len(CData(11)) - 40))
                     End If
                 Case 3
                     lsvDPCKiso.Items.Add("重症度等　：" & Mid(CData(11), 1, 20))
-                    lsvDPCKiso.Items.Add("　　　　　　" & Mid(CData(11), 21, Len(CData(11)) - 20))
-                    lsvDPCKiso.Items.Add("　　　　　　" & Mid(CData(11), 41, Len(CData(11)) - 40))
+                    lsvDPCKiso.Items.Add("　　　　　　" & Mid(CData(11), 21, 20))
+                    lsvDPCKiso.Items.Add("　　　　　　" & Mid(CData(11), 41, 20))
                     If Len(CData(11)) > 60 Then
                         lsvDPCKiso.Items.Add("　　　　　　" & Mid(CData(11), 61, Len(CData(11)) - 60))
                     End If
                 Case 4
                     lsvDPCKiso.Items.Add("重症度等　：" & Mid(CData(11), 1, 20))
-                    lsvDPCKiso.Items.Add("　　　　　　" & Mid(CData(11), 21, Len(CData(11)) - 20))
-                    lsvDPCKiso.Items.Add("　　　　　　" & Mid(CData(11), 41, Len(CData(11)) - 40))
-                    lsvDPCKiso.Items.Add("　　　　　　" & Mid(CData(11), 61, Len(CData(11)) - 60))
+                    lsvDPCKiso.Items.Add("　　　　　　" & Mid(CData(11), 21, 20))
+                    lsvDPCKiso.Items.Add("　　　　　　" & Mid(CData(11), 41, 20))
+                    lsvDPCKiso.Items.Add("　　　　　　" & Mid(CData(11), 61, 20))
                     If Len(CData(11)) > 80 Then
                         lsvDPCKiso.Items.Add("　　　　　　" & Mid(CData(11), 81, Len(CData(11)) - 80))
                     End If
@@ -429,15 +429,15 @@ Partial Public Class Form_Main
         End If
 
         i = 1
-        ' Each following record is tested before its type is checked, so the first record outside
-        ' GA, HH and GT is tested too. Any field 2 of "3" sets kubun 1, otherwise 2. A record of
+        ' Each following record of type GA, HH or GT is tested, and the first record of another
+        ' type ends the scan. Any field 2 of "3" sets kubun 1, otherwise 2. A record of
         ' another type must follow the group, or the scan runs past the data.
         Do
             ' Double quotes are not removed here as in the other routines, so a quoted field 2
             ' never equals "3".
             CData = Split(RezeptData(RecNo + i), ",")
 
-            If CData(2) = "3" Then
+            If (CData(0) = "GA" Or CData(0) = "HH" Or CData(0) = "GT") AndAlso CData(2) = "3" Then
                 DPCAdjustKubun = 1
                 Exit Sub
             End If
