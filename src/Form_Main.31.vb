@@ -312,7 +312,7 @@ Partial Public Class Form_Main
             ' Each stored adjustment record is shown as a total line with code "93", and its field
             ' 8 points are added to the totals.
             Do Until (DPCTyosei(i) = "")
-                StrWork0 = Split(DPCTyosei(i), ",")
+                StrWork0 = Split(Replace(DPCTyosei(i), """", ""), ",")
                 ' When the amount is unchanged, only the final figure is printed. The spaces keep
                 ' it aligned with the other total lines.
                 If StrWork0(6) = StrWork0(8) Then
