@@ -15,8 +15,8 @@ Partial Public Class Form_Main
         ' Holds the two-character prefix of the payer number just before the one starting with
         ' "12".
         Dim Hutan20K2 As String
-        ' There is no Case Else, so an unlisted or empty code leaves Hutan as an earlier call set
-        ' it, and that old pattern is copied into CheckTensuFlag too.
+        ' An unlisted or empty code falls to Case Else, which clears every slot, so no pattern
+        ' from an earlier call is kept or copied into CheckTensuFlag.
         Select Case HutanKubun
             Case "1"
                 Hutan(0) = True
@@ -204,6 +204,12 @@ Partial Public Class Form_Main
                 Hutan(2) = True
                 Hutan(3) = True
                 Hutan(4) = True
+            Case Else
+                Hutan(0) = False
+                Hutan(1) = False
+                Hutan(2) = False
+                Hutan(3) = False
+                Hutan(4) = False
         End Select
         ' Snapshot taken before the label and payer-number overrides below, so CheckTensuFlag
         ' keeps the pattern the code alone gives while Hutan gets adjusted.
