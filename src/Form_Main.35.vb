@@ -276,7 +276,7 @@ Partial Public Class Form_Main
                         If Hutan(I) = True Then
                             N9031TenKei(I) += (KasanKai(I) * Kaisu)
                         End If
-                    ElseIf N9032Ten = KasanKai(1) Then
+                    ElseIf N9032Ten = KasanKai(0) Then
                         If I = 0 Then
                             N9032Ten = KasanKai(I)
                             N9032Day += Kaisu
@@ -292,7 +292,7 @@ Partial Public Class Form_Main
                         If Hutan(I) = True Then
                             N9032TenKei(I) += (KasanKai(I) * Kaisu)
                         End If
-                    ElseIf N9033Ten = KasanKai(2) Then
+                    ElseIf N9033Ten = KasanKai(0) Then
                         If I = 0 Then
                             N9033Ten = KasanKai(I)
                             N9033Day += Kaisu
@@ -308,7 +308,7 @@ Partial Public Class Form_Main
                         If Hutan(I) = True Then
                             N9033TenKei(I) += (KasanKai(I) * Kaisu)
                         End If
-                    ElseIf N9034Ten = KasanKai(3) Then
+                    ElseIf N9034Ten = KasanKai(0) Then
                         If I = 0 Then
                             N9034Ten = KasanKai(I)
                             N9034Day += Kaisu
@@ -324,7 +324,7 @@ Partial Public Class Form_Main
                         If Hutan(I) = True Then
                             N9034TenKei(I) += (KasanKai(I) * Kaisu)
                         End If
-                    ElseIf N9035Ten = KasanKai(4) Then
+                    ElseIf N9035Ten = KasanKai(0) Then
                         If I = 0 Then
                             N9035Ten = KasanKai(I)
                             N9035Day += Kaisu
