@@ -297,8 +297,8 @@ Partial Public Class Form_Main
                         End If
                     Next i
                     stsStatusStr.Text = ""
-                    Cursor = Cursors.Default
                 End If
+                Cursor = Cursors.Default
             End If
         End If
     End Sub
@@ -450,8 +450,9 @@ Partial Public Class Form_Main
             Next ColMem
             '摘要欄
             i = 0
-            ' diff is not reset, so column 1 here subtracts the growth counted for lsvSyobyo as
-            ' well as this list's own code column.
+            ' diff is reset to the growth of columns 2 and 3, so column 1 here subtracts only this
+            ' list's own growth.
+            diff = (Math.Ceiling(100 * SyobyoTekiyouFPer) - 100) + (Math.Ceiling(60 * SyobyoTekiyouFPer) - 60)
             For Each ColMem In lsvTSyobyo.Columns
                 Select Case i
                     Case 0
