@@ -1090,7 +1090,9 @@ Partial Public Class Form_Main
                                         If sgyo(4) = "" Then sgyo(4) = "1"
                                         TmpData(TmpLine, 11) = sgyo(4)
                                         TmpData(TmpLine, 12) = CommentTemp
-                                        TmpData(TmpLine, 13) = CSng(sgyo(4) * CInt(CommentTemp))
+                                        If IsNumeric(CommentTemp) Then
+                                            TmpData(TmpLine, 13) = CSng(sgyo(4) * CInt(CommentTemp))
+                                        End If
                                         TmpData(TmpLine, 14) = sgyo(2) '採用
 
 
@@ -1099,8 +1101,10 @@ Partial Public Class Form_Main
 
                                         If CSng(temp) < CSng(FilterContentsTemp(m, 10)) Then FilterContentsTemp(m, 10) = temp
                                         If CSng(temp) > CSng(FilterContentsTemp(m, 11)) Then FilterContentsTemp(m, 11) = temp
-                                        FilterContentsTemp(m, 12) = CInt(FilterContentsTemp(m, 12)) + CInt(CommentTemp)
-                                        FilterContentsTemp(m, 13) = CSng(FilterContentsTemp(m, 13)) + CSng(temp) * CInt(CommentTemp)
+                                        If IsNumeric(CommentTemp) Then
+                                            FilterContentsTemp(m, 12) = CInt(FilterContentsTemp(m, 12)) + CInt(CommentTemp)
+                                            FilterContentsTemp(m, 13) = CSng(FilterContentsTemp(m, 13)) + CSng(temp) * CInt(CommentTemp)
+                                        End If
 
                                     End If
 
@@ -1205,7 +1209,9 @@ Partial Public Class Form_Main
                                         If sgyo(4) = "" Then sgyo(4) = "1"
                                         TmpData(TmpLine, 11) = sgyo(4)
                                         TmpData(TmpLine, 12) = CommentTemp
-                                        TmpData(TmpLine, 13) = CSng(sgyo(4) * CInt(CommentTemp))
+                                        If IsNumeric(CommentTemp) Then
+                                            TmpData(TmpLine, 13) = CSng(sgyo(4) * CInt(CommentTemp))
+                                        End If
                                         TmpData(TmpLine, 14) = sgyo(2) '採用
 
 
@@ -1214,8 +1220,10 @@ Partial Public Class Form_Main
 
                                         If CSng(temp) < CSng(FilterContentsTemp(m, 10)) Then FilterContentsTemp(m, 10) = temp
                                         If CSng(temp) > CSng(FilterContentsTemp(m, 11)) Then FilterContentsTemp(m, 11) = temp
-                                        FilterContentsTemp(m, 12) = CInt(FilterContentsTemp(m, 12)) + CInt(CommentTemp)
-                                        FilterContentsTemp(m, 13) = CSng(FilterContentsTemp(m, 13)) + CSng(temp) * CInt(CommentTemp)
+                                        If IsNumeric(CommentTemp) Then
+                                            FilterContentsTemp(m, 12) = CInt(FilterContentsTemp(m, 12)) + CInt(CommentTemp)
+                                            FilterContentsTemp(m, 13) = CSng(FilterContentsTemp(m, 13)) + CSng(temp) * CInt(CommentTemp)
+                                        End If
 
                                     End If
 
@@ -1368,10 +1376,10 @@ Partial Public Class Form_Main
                                                         If FilterContentsTemp(m, 1) <> "" Then
                                                             '値が指定されている場合
                                                             If FilterContentsTemp(m, 1) = CoItem(coNo) Then FlgCo(coNo) = True
-                                                        Else
+                                                        ElseIf CoValue(coNo) <> "" Then
                                                             If InStr(Replace(FilterContentsTemp(m, 3), "　", " "), " ") = 0 Then
 
-                                                                If InStr(gyo2, FilterContentsTemp(m, 3)) >= 1 Then
+                                                                If InStr(CoValue(coNo), FilterContentsTemp(m, 3)) >= 1 Then
                                                                     flag = True
                                                                 End If
 
@@ -1383,13 +1391,13 @@ Partial Public Class Form_Main
                                                                 For Each temp As String In ary
                                                                     If Mid(temp, 1, 5) = "<NOT>" Then
                                                                         'NOT検索の場合
-                                                                        If InStr(Trim(Replace(StrConv(gyo2, vbUpperCase), "ー", "－")), Replace(temp, "<NOT>", "")) >= 1 Then
+                                                                        If InStr(Trim(Replace(StrConv(CoValue(coNo), vbUpperCase), "ー", "－")), Replace(temp, "<NOT>", "")) >= 1 Then
                                                                             TempFlag = False
                                                                         End If
 
                                                                     Else
 
-                                                                        If InStr(Trim(Replace(StrConv(gyo2, vbUpperCase), "ー", "－")), temp) = 0 Then
+                                                                        If InStr(Trim(Replace(StrConv(CoValue(coNo), vbUpperCase), "ー", "－")), temp) = 0 Then
                                                                             TempFlag = False
                                                                         End If
 
@@ -1480,12 +1488,18 @@ Partial Public Class Form_Main
                                                                 TmpData(TmpLine, 6) = ""
                                                                 TmpData(TmpLine, 7) = ""
                                                                 TmpData(TmpLine, 8) = ""
-                                                                TmpData(TmpLine, 9) = MstSData(stuKey, 6)
+                                                                If stuKey <> 99999999 Then
+                                                                    TmpData(TmpLine, 9) = MstSData(stuKey, 6)
+                                                                Else
+                                                                    TmpData(TmpLine, 9) = ""
+                                                                End If
                                                                 TmpData(TmpLine, 10) = ""
                                                                 If sgyo(4) = "" Then sgyo(4) = "1"
                                                                 TmpData(TmpLine, 11) = sgyo(4)
                                                                 TmpData(TmpLine, 12) = CommentTemp
-                                                                TmpData(TmpLine, 13) = CSng(sgyo(4) * CInt(CommentTemp))
+                                                                If IsNumeric(CommentTemp) Then
+                                                                    TmpData(TmpLine, 13) = CSng(sgyo(4) * CInt(CommentTemp))
+                                                                End If
                                                                 TmpData(TmpLine, 14) = sgyo(2) '採用
 
                                                                 '医薬品の場合
@@ -1509,12 +1523,18 @@ Partial Public Class Form_Main
                                                                 TmpData(TmpLine, 6) = ""
                                                                 TmpData(TmpLine, 7) = ""
                                                                 TmpData(TmpLine, 8) = ""
-                                                                TmpData(TmpLine, 9) = MstYData(stuKey, 4)
+                                                                If stuKey <> 99999999 Then
+                                                                    TmpData(TmpLine, 9) = MstYData(stuKey, 4)
+                                                                Else
+                                                                    TmpData(TmpLine, 9) = ""
+                                                                End If
                                                                 TmpData(TmpLine, 10) = ""
                                                                 If sgyo(4) = "" Then sgyo(4) = "1"
                                                                 TmpData(TmpLine, 11) = sgyo(4)
                                                                 TmpData(TmpLine, 12) = CommentTemp
-                                                                TmpData(TmpLine, 13) = CSng(sgyo(4) * CInt(CommentTemp))
+                                                                If IsNumeric(CommentTemp) Then
+                                                                    TmpData(TmpLine, 13) = CSng(sgyo(4) * CInt(CommentTemp))
+                                                                End If
                                                                 TmpData(TmpLine, 14) = sgyo(2) '採用
 
                                                                 '材料の場合
@@ -1550,12 +1570,18 @@ Partial Public Class Form_Main
                                                                 TmpData(TmpLine, 6) = ""
                                                                 TmpData(TmpLine, 7) = ""
                                                                 TmpData(TmpLine, 8) = ""
-                                                                TmpData(TmpLine, 9) = MstTData(stuKey, 4)
+                                                                If stuKey <> 99999999 Then
+                                                                    TmpData(TmpLine, 9) = MstTData(stuKey, 4)
+                                                                Else
+                                                                    TmpData(TmpLine, 9) = ""
+                                                                End If
                                                                 TmpData(TmpLine, 10) = ""
                                                                 If sgyo(4) = "" Then sgyo(4) = "1"
                                                                 TmpData(TmpLine, 11) = sgyo(4)
                                                                 TmpData(TmpLine, 12) = CommentTemp
-                                                                TmpData(TmpLine, 13) = CSng(sgyo(4) * CInt(CommentTemp))
+                                                                If IsNumeric(CommentTemp) Then
+                                                                    TmpData(TmpLine, 13) = CSng(sgyo(4) * CInt(CommentTemp))
+                                                                End If
                                                                 TmpData(TmpLine, 14) = sgyo(2) '採用
 
                                                         End Select
