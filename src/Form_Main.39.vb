@@ -59,12 +59,12 @@ Partial Public Class Form_Main
         Next rr
         FilterCnt = 0
 
-        ' An exception ends the whole loop. The failing claim keeps only the filters already
-        ' applied to it, and every later claim keeps "1" from the reset above. CInt and CDec raise
-        ' on a blank or non-numeric column, for example the age in column 9 or the points in
-        ' column 16.
+        ' An exception drops the failing claim and the loop goes on with the next one. CInt and
+        ' CDec raise on a blank or non-numeric column, for example the age in column 9 or the
+        ' points in column 16.
         Try
             For rr = 0 To RezeptMax - 1
+                Try
                 'フィルタ１　請求状況
                 If RezeptInfo(rr, 10) = "1" And FilterSeikyu = 2 Then
                     ' FilterSeikyu 2 drops status "1" and FilterSeikyu 1 drops "2". Any other
@@ -84,8 +84,8 @@ Partial Public Class Form_Main
                     Case 3  '訪問診療
                         If RezeptInfo(rr, 1) <> "8" Then RezeptInfo(rr, 4) = "0"
                     Case 4  '薬局
-                        ' Column 1 goes through CInt here, so a non-numeric value raises and ends
-                        ' the stage.
+                        ' Column 1 goes through CInt here, so a non-numeric value raises and drops
+                        ' the claim.
                         If CInt(RezeptInfo(rr, 1)) >= 4 Then RezeptInfo(rr, 4) = "0"
                 End Select
 
@@ -483,8 +483,14 @@ Partial Public Class Form_Main
 
                 ' FilterCnt counts every claim the loop gets through, whether or not it passed. So
                 ' the test at 413 skips the content stage only when no claim was processed, that
-                ' is when RezeptMax is 0 or the first claim raised.
+                ' is when RezeptMax is 0 or every claim raised.
                 FilterCnt = FilterCnt + 1
+                Catch ex As Exception
+                    RezeptInfo(rr, 4) = "0"
+                    MsgBox(CStr(rr + 1) & "件目を処理中にエラーが発生しました。" & vbCrLf & ex.Message,
+                           MsgBoxStyle.Critical,
+                           "基本条件フィルタ処理")
+                End Try
             Next rr
         Catch ex As Exception
             ' rr + 1 is the one-based number of the claim that raised.
@@ -670,6 +676,7 @@ Partial Public Class Form_Main
             Try
                 'レセプトごとに当てはめていく
                 For i = 0 To ListCnt - 1
+                    Try
                     ' Flattens the group's passing claims into one row list. XMLCodeNodeRecNum
                     ' holds RezeptData row indexes, and XMLCodeNodeRecXMLNum holds the matching
                     ' one-based claim index.
@@ -802,6 +809,7 @@ Partial Public Class Form_Main
                         ' empty therefore uses the count from the last row read before it, and
                         ' rows are read from the end backward.
                         Tensuu = ""
+                        CheckCommentFlg = False
 
                         'データチェックループ(最下層(Index=0)から)
                         For k = XCNRDataSetCnt - 1 To 0 Step -1
@@ -823,7 +831,6 @@ Partial Public Class Form_Main
                                 RecCodeName = ""
 
                                 flg = False
-                                CheckCommentFlg = False
 
                                 Select Case FilterData(k2, 0)
                                     Case "傷病"
@@ -1191,8 +1198,8 @@ Partial Public Class Form_Main
                                             TenkenListData(k, 11) = CheckData(4)           '点数単価
                                             TenkenListData(k, 12) = Tensuu           '数量・回数
                                             ' Here the count is not tested with IsNumeric. A blank
-                                            ' or non-numeric Tensuu makes CInt raise and ends the
-                                            ' content stage.
+                                            ' or non-numeric Tensuu makes CInt raise and drops the
+                                            ' group's claims.
                                             TenkenListData(k, 13) = CStr(CSng(CDbl(CheckData(4)) * CInt(Tensuu)))           '数量・点数
                                             TenkenListData(k, 14) = CheckData(2)
 
@@ -1446,21 +1453,21 @@ Partial Public Class Form_Main
                                                             'コメントラベル
                                                             'レセ電コード=医療材料コード
                                                             If CheckData(11) <> "" Then
-                                                                commentCode(0) = CheckData(7)           'コード
+                                                                commentCode(0) = CheckData(11)           'コード
                                                                 realCommentData(0) = GetCommentName(CheckData(11), CheckData(12))           'コメント
                                                             Else
                                                                 commentCode(0) = ""
                                                                 realCommentData(0) = ""
                                                             End If
                                                             If CheckData(13) <> "" Then
-                                                                commentCode(1) = CheckData(9)           'コード
+                                                                commentCode(1) = CheckData(13)           'コード
                                                                 realCommentData(1) = GetCommentName(CheckData(13), CheckData(14))           'コメント
                                                             Else
                                                                 commentCode(1) = ""
                                                                 realCommentData(1) = ""
                                                             End If
                                                             If CheckData(15) <> "" Then
-                                                                commentCode(2) = CheckData(11)           'コード
+                                                                commentCode(2) = CheckData(15)           'コード
                                                                 realCommentData(2) = GetCommentName(CheckData(15), CheckData(16))           'コメント
                                                             Else
                                                                 commentCode(2) = ""
@@ -1480,10 +1487,10 @@ Partial Public Class Form_Main
                                                             If FilterData(k2, 1) = commentCode(ii) Then
                                                                 commentDataSet(ii) = True
                                                             End If
-                                                        Else
+                                                        ElseIf realCommentData(ii) <> "" Then
                                                             If InStr(Replace(FilterData(k2, 3), "　", " "), " ") = 0 Then
                                                                 '空白がなければフリーワード検索をしないので普通の検索
-                                                                If InStr(RecCodeName, FilterData(k2, 3)) >= 1 Then flg = True
+                                                                If InStr(realCommentData(ii), FilterData(k2, 3)) >= 1 Then commentDataSet(ii) = True
                                                             Else
                                                                 'スペースによって検索文字列を検索
                                                                 Dim strCheckData As String
@@ -1492,18 +1499,18 @@ Partial Public Class Form_Main
                                                                 For Each strCheckData In Split(Replace(FilterData(k2, 3), "　", " "), " ")
                                                                     If Mid(strCheckData, 1, 5) = "<NOT>" Then
                                                                         'NOT検索のとき
-                                                                        If InStr(Trim(Replace(StrConv(RecCodeName, vbUpperCase), "ー", "－")), Replace(strCheckData, "<NOT>", "")) >= 1 Then
+                                                                        If InStr(Trim(Replace(StrConv(realCommentData(ii), vbUpperCase), "ー", "－")), Replace(strCheckData, "<NOT>", "")) >= 1 Then
                                                                             FreewordFlg = False
                                                                         End If
                                                                     Else
-                                                                        If InStr(Trim(Replace(StrConv(RecCodeName, vbUpperCase), "ー", "－")), strCheckData) = 0 Then
+                                                                        If InStr(Trim(Replace(StrConv(realCommentData(ii), vbUpperCase), "ー", "－")), strCheckData) = 0 Then
                                                                             FreewordFlg = False
                                                                         End If
                                                                     End If
                                                                 Next
                                                                 '普通の検索
                                                                 If FreewordFlg = True Then
-                                                                    flg = True
+                                                                    commentDataSet(ii) = True
                                                                 End If
                                                             End If
                                                         End If
@@ -1568,7 +1575,7 @@ Partial Public Class Form_Main
                                                                 TenkenListData(k, 6) = ""           '回数
                                                                 TenkenListData(k, 7) = ""           '点数
                                                                 TenkenListData(k, 8) = ""           '略号
-                                                                TenkenListData(k, 9) = MstSData(CLongCode2, 6)           '警告
+                                                                TenkenListData(k, 9) = If(CLongCode2 <> 99999999, MstSData(CLongCode2, 6), "")           '警告
                                                                 TenkenListData(k, 10) = ""           '左
                                                                 If CheckData(4) = "" Then
                                                                     CheckData(4) = "1"
@@ -1599,7 +1606,7 @@ Partial Public Class Form_Main
                                                                 TenkenListData(k, 6) = ""           '回数
                                                                 TenkenListData(k, 7) = ""           '点数
                                                                 TenkenListData(k, 8) = ""           '略号
-                                                                TenkenListData(k, 9) = MstYData(CLongCode2, 4)           '警告
+                                                                TenkenListData(k, 9) = If(CLongCode2 <> 99999999, MstYData(CLongCode2, 4), "")           '警告
                                                                 TenkenListData(k, 10) = ""           '左
                                                                 If CheckData(4) = "" Then
                                                                     CheckData(4) = "1"
@@ -1643,7 +1650,7 @@ Partial Public Class Form_Main
                                                                 TenkenListData(k, 6) = ""           '回数
                                                                 TenkenListData(k, 7) = ""           '点数
                                                                 TenkenListData(k, 8) = ""           '略号
-                                                                TenkenListData(k, 9) = MstTData(CLongCode2, 4)           '単位
+                                                                TenkenListData(k, 9) = If(CLongCode2 <> 99999999, MstTData(CLongCode2, 4), "")           '単位
                                                                 TenkenListData(k, 10) = ""           '左
                                                                 If CheckData(4) = "" Then
                                                                     CheckData(4) = "1"
@@ -2202,10 +2209,10 @@ Partial Public Class Form_Main
                             Dim oneNum As String
                             oneNum = XMLCodeNodeRecXMLNum(k)
 
-                            Do While k > 0 And flgNoXMLEd = False
+                            Do While k >= 0 And flgNoXMLEd = False
                                 If oneNum = XMLCodeNodeRecXMLNum(k) Then
                                     '同じxmlの時
-                                    If ModuleMain.FilterData(k, 0) <> "0" Then
+                                    If ModuleMain.FilterData(XMLCodeNodeRecNum(k), 0) <> "0" Then
                                         'フィルタされない行があったら
                                         flgNoXMLSet = True
                                         k = k - 1
@@ -2216,17 +2223,25 @@ Partial Public Class Form_Main
                                     flgNoXMLEd = True
                                 End If
                             Loop
+                            If flgNoXMLEd = True Then k = k + 1
 
                             If flgNoXMLSet = True Then
                                 FilterCnt += 1
                             End If
                         Loop
                     End If
+                    Catch ex As Exception
+                        For Each ClaimNo As String In Split(tmpListEdRecData(i), ",")
+                            RezeptInfo(CInt(ClaimNo), 4) = "0"
+                        Next
+                        MsgBox(CStr(i + 1) & "件目を処理中にエラーが発生しました。" & vbCrLf & ex.Message,
+                               MsgBoxStyle.Critical,
+                               "診療内容条件フィルタ処理")
+                    End Try
                 Next i
             Catch ex As Exception
-                ' One failing group ends the content stage. Later groups are neither checked nor
-                ' counted and keep their marks from the basic stage. i + 1 is the one-based group
-                ' number.
+                ' An error outside the checks of a single group ends the content stage. i + 1 is
+                ' the one-based group number.
                 MsgBox(CStr(i + 1) & "件目を処理中にエラーが発生しました。" & vbCrLf & ex.Message,
                        MsgBoxStyle.Critical,
                        "診療内容条件フィルタ処理")
