@@ -47,6 +47,7 @@ Partial Public Class Form_Main
 
         'チェック機能設定画面を表示する
         frmSetup.ShowDialog()
+        frmSetup.Dispose()
 
         'チェック実行フラグがたっているなら実行する
         If CheckFlag = 1 Then
@@ -458,7 +459,7 @@ Partial Public Class Form_Main
                 flg = False
                 Do Until flg = True Or SyobyoArr4(Ctr2) = ""
                     '比較対象テーブルの場合
-                    If CheckSyobyo4Tenki = 0 Or (CheckSyobyo4Tenki = 1 And lsvSyobyo.Items(Ctr2).SubItems(3).Text = "") Then
+                    If CheckSyobyo4Tenki = 0 Or (CheckSyobyo4Tenki = 1 And lsvSyobyo.Items(Ctr1).SubItems(3).Text = "") Then
 
                         'LSV1の傷病名を変換する
                         StrHenkan = CheckSyobyo4MakeStr(lsvSyobyo.Items(Ctr1).SubItems(1).Text)
