@@ -78,7 +78,7 @@ Partial Public Class Form_Main
 					If CInt(RezeptInfo(OutCnt, 13)) >= 42204 Then  '新区分から出力はコードで出力に変更
 						OutKamei = MakeOutKamei(RezeptInfo(OutCnt, 36), RezeptInfo(OutCnt, 37), RezeptInfo(OutCnt, 38))
 					Else
-						If Trim(RezeptInfo(OutCnt, 14)) <> "" Then
+						If Trim(RezeptInfo(OutCnt, 14)) <> "" And IsNumeric(RezeptInfo(OutCnt, 14)) Then
 							OutKamei = Kamei(RezeptInfo(OutCnt, 14))
 						End If
 					End If
@@ -183,6 +183,10 @@ Partial Public Class Form_Main
 		End If
 
 		OSD_MemoFolder = Mid(OFD_File, 1, InStrRev(OFD_File, "\"))
+
+		For NowNo = 0 To RezeptMax - 1
+			RezeptInfo(NowNo, 25) = ""
+		Next
 
 		NowFile = FreeFile
 		MeisaiText = ""
@@ -378,6 +382,7 @@ Partial Public Class Form_Main
         stsStatusStr.Text = "エラーリストを保存中..."
         stsStatusBar.Refresh()
 
+        Try
         FileOpen(NowFile, SFD_File, OpenMode.Output)
 
         ' Fourteen columns. SubItems 0 to 4 fill エラー, 種別, 診区, 一連番号 and 内容 in that order.
@@ -397,7 +402,7 @@ Partial Public Class Form_Main
             If CInt(RezeptInfo(NowNo, 13)) >= 42204 Then  '新区分から出力はコードで出力に変更
                 OutKamei = MakeOutKamei(RezeptInfo(NowNo, 36), RezeptInfo(NowNo, 37), RezeptInfo(NowNo, 38))
             Else
-                If Trim(RezeptInfo(NowNo, 14)) <> "" Then
+                If Trim(RezeptInfo(NowNo, 14)) <> "" And IsNumeric(RezeptInfo(NowNo, 14)) Then
                     OutKamei = Kamei(RezeptInfo(NowNo, 14))
                 End If
             End If
@@ -450,6 +455,14 @@ Partial Public Class Form_Main
         TenkenKekkaStop = False
         Call GetMeisai(OriginalNowNo, OriginalMeisaiNo)
         Call MsgBox("エラーリストを " & CStr(OutLine) & "件出力し、保存を完了しました。", MsgBoxStyle.OKOnly Or MsgBoxStyle.Information, "エラーリスト保存")
+        Catch ex As Exception
+            FileClose(NowFile)
+            TenkenKekkaStop = False
+            txtDispRezeptNow.Text = CStr(OriginalNowNo)
+            DispRezeptNo = OriginalNowNo
+            Call GetMeisai(OriginalNowNo, OriginalMeisaiNo)
+            Call MsgBox("エラーリストの保存中に、" & CStr(NowNo + 1) & "番目のレセプトでエラーが発生しました。" & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.OKOnly Or MsgBoxStyle.Critical, "エラーリスト保存")
+        End Try
         Me.Cursor = System.Windows.Forms.Cursors.Default
         If btnReleaseFilterSet.Enabled = False Then
             stsStatusStr.Text = ""
