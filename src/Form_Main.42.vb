@@ -15,6 +15,7 @@ Partial Public Class Form_Main
         Dim DispMeisaiCnt As Integer
         Dim Kensuu As Integer
         Dim iRow As Integer
+        Dim DNo As Integer
 
         If RezeptMax = 0 Then
             MsgBox("レセプトファイルが開かれていません。", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "エラーリスト保存")
@@ -116,10 +117,10 @@ Partial Public Class Form_Main
             ' to 4.
             PrintLine(fnum, wLineData)
 
-            ' This local DNo hides the form-level DNo inside the Try block. The loop ends when
+            ' The local DNo hides the form-level DNo throughout this method. The loop ends when
             ' DispRezeptNoCheck returns 0, and each next search starts at DNo + 1 so no claim is
             ' visited twice.
-            Dim DNo As Integer = DispRezeptNoCheck(1, 2)
+            DNo = DispRezeptNoCheck(1, 2)
             Do While DNo <> 0
                 stsProcess.Value = DNo - 1
                 'DispMeisai1.SelectedIndexを全て参照するようにする
@@ -129,10 +130,10 @@ Partial Public Class Form_Main
                 GetMeisai(DNo, 0)
                 wBikou = ""
                 ' Claims whose column 13 is below 42204 take the department from Kamei by the code
-                ' in column 14, or none when that is blank. Later claims build it from columns 36
-                ' to 38.
+                ' in column 14, or none when that is blank or non-numeric. Later claims build it
+                ' from columns 36 to 38.
                 If CInt(RezeptInfo(DNo - 1, 13)) < 42204 Then
-                    If Trim(RezeptInfo(DNo - 1, 14)) <> "" Then
+                    If Trim(RezeptInfo(DNo - 1, 14)) <> "" And IsNumeric(RezeptInfo(DNo - 1, 14)) = True Then
                         wBikou = Kamei(CInt(RezeptInfo(DNo - 1, 14)))
                     End If
                 Else
@@ -210,7 +211,7 @@ Partial Public Class Form_Main
             DispRezeptNo = wFRezeptNo
             TenkenKekkaStop = False
             GetMeisai(wFRezeptNo, wFKamei)
-            MsgBox("エラーリストの保存中に、" & DNo + 1 & "番目のレセプトでエラーが発生しました。" & vbCrLf & ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "エラーリスト保存")
+            MsgBox("エラーリストの保存中に、" & DNo & "番目のレセプトでエラーが発生しました。" & vbCrLf & ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "エラーリスト保存")
         End Try
         Cursor = Cursors.Default
 
