@@ -97,6 +97,7 @@ Partial Public Class Form_Main
         ' WriteSetup below.
         SetupFlag = False
         frmSS.ShowDialog()
+        frmSS.Dispose()
 
         ' When the check label changed, column 29 of every claim is reset to "0" before the claims
         ' are shown again.
@@ -130,7 +131,7 @@ Partial Public Class Form_Main
     End Sub
 
     ''' <summary>
-    ''' Any text is accepted, but the drop appends DADStr rather than the dragged data.
+    ''' Any text is accepted, and the drop appends the dragged text.
     ''' </summary>
     Private Sub txtMemo_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles txtMemo.DragEnter
         '１項目をコピーしてきた時
@@ -143,12 +144,12 @@ Partial Public Class Form_Main
     End Sub
 
     ''' <summary>
-    ''' DADStr was built by the list MouseMove handler that started this drag.
+    ''' The dropped text may come from a list MouseMove handler or from another window.
     ''' </summary>
     Private Sub txtMemo_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles txtMemo.DragDrop
         '１項目をコピーしてきた時
         '　選択されている項目を追加
-        txtMemo.Text = txtMemo.Text & DADStr
+        txtMemo.Text = txtMemo.Text & CStr(e.Data.GetData(DataFormats.Text))
     End Sub
 
     '診療行為コメント表示関連

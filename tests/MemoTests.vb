@@ -14,8 +14,8 @@ Public Class MemoTests
 
         ' Enter in the memo box types a bare LF under Mono; a dropped row ends in CRLF.
         main.txtMemo.Text = "line one" & vbLf & "line two "
-        ModuleMain.DADStr = "1 11 01 SI 111000110 初診料" & vbNewLine
-        CallPrivate(main, "txtMemo_DragDrop", main.txtMemo, Nothing)
+        Dim row As New DataObject(DataFormats.Text, "1 11 01 SI 111000110 初診料" & vbNewLine)
+        CallPrivate(main, "txtMemo_DragDrop", main.txtMemo, New DragEventArgs(row, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
         CallPrivate(main, "mnuEditTenken_Click", main, EventArgs.Empty)
         Assert.True(main.chkTenken.Checked)
 
