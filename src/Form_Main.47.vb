@@ -521,6 +521,8 @@ Partial Public Class Form_Main
             MsgBox("作業状態を戻す過程でエラーが発生しました。" _
                 & vbCrLf & "再開処理を中止します。" _
                 & vbCrLf & ex.Message, MsgBoxStyle.Critical, "レセプト点検の再開")
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 End Class
