@@ -101,7 +101,7 @@ Partial Public Class Form_Main
 
                 For j = 0 To UBound(TenkenLine)
                     RecArr = Split(TenkenLine(j), ",")
-                    For n = 0 To UBound(RecArr)
+                    For n = 0 To Math.Min(UBound(RecArr), UBound(TenkenKekka, 2))
                         TenkenKekka(j, n) = RecArr(n)
                     Next
                 Next
@@ -487,8 +487,8 @@ Partial Public Class Form_Main
         ' the first page.
         PPages = 1
         PRec = 0
-        If Me.PrintDocument1.DefaultPageSettings.Landscape Then
-            Me.PrintDocument1.DefaultPageSettings.Landscape = False
+        If pd.DefaultPageSettings.Landscape Then
+            pd.DefaultPageSettings.Landscape = False
         End If
 
         If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
