@@ -129,7 +129,8 @@ Partial Public Class Form_Main
                     End If
                 End If
                 '   内容の条件の指定
-                If (ModuleMain.SpecialCheckLabel = 1) Then
+                If btnJyuran.Checked Then
+                ElseIf (ModuleMain.SpecialCheckLabel = 1) Then
                     If ModuleMain.RezeptInfo(ModuleMain.PRec, 29) = "1" Then
                         ExitFG = True
                     End If
@@ -208,6 +209,8 @@ Partial Public Class Form_Main
             ModuleMain.PPages += 1
             e.HasMorePages = True
         End If
+        Fpa.Dispose()
+        Fpb.Dispose()
         Exit Sub
 
     End Sub
@@ -473,7 +476,9 @@ Partial Public Class Form_Main
             '描画比率を算出
             zoom = 1 - (ImgX - (dx - prnX)) / ImgX
         End If
+        If ImgY * zoom > dy - prnY Then zoom = (dy - prnY) / ImgY
         e.Graphics.DrawImage(rebball, PointX, PointY, ImgX * zoom, ImgY * zoom)
+        rebball.Dispose()
 
     End Sub
 
