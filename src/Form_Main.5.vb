@@ -27,10 +27,10 @@ Partial Public Class Form_Main
 					' The key is trimmed and lower-cased, so the Case labels below must stay
 					' lower-case. Matching is case-insensitive.
 					leftstr = VB.LCase(Trim(VB.Left(linedata, InStr(linedata, "=") - 1)))
-					' Keeps Len - p - 1 characters, where p is the position of "=", so the one
-					' character right after "=" is skipped. For example, "memowidth= 300" has "="
-					' at 10 of 14 characters and yields 3 characters, "300".
-					rightstr = Trim(Microsoft.VisualBasic.Right(linedata, Len(linedata) - InStr(linedata, "=") - 1))
+					' Keeps Len - p characters, where p is the position of "=", so everything
+					' after "=" is kept. For example, "memowidth= 300" has "=" at 10 of 14
+					' characters and yields 4 characters, trimmed to "300".
+					rightstr = Trim(Microsoft.VisualBasic.Right(linedata, Len(linedata) - InStr(linedata, "=")))
 
 					Select Case leftstr
 						Case "networkfolder" : NetworkFolder = rightstr
