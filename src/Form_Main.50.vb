@@ -524,7 +524,11 @@ Partial Public Class Form_Main
 
                                         ' Writes one row for each matched line, and SihariCnt
                                         ' counts these for the empty-row check after the scan.
-                                        PrintLine(FilterLISTBAT_OUTFileNo, FilterLISTBAT_Item & KoumokuKekka_Tyousa & "," & FilterName & "," & KouhiTaisyo(0) & "," & KouhiTaisyo(1) & "," & KouhiTaisyo(2) & "," & KouhiTaisyo(3))
+                                        If SpecialFilterNyuTaiin = 0 Then
+                                            PrintLine(FilterLISTBAT_OUTFileNo, FilterLISTBAT_Item & KoumokuKekka_Tyousa & "," & FilterName & "," & KouhiTaisyo(0) & "," & KouhiTaisyo(1) & "," & KouhiTaisyo(2) & "," & KouhiTaisyo(3))
+                                        Else
+                                            PrintLine(FilterLISTBAT_OUTFileNo, FilterLISTBAT_Item & KoumokuKekka_Tyousa & "," & FilterName & "," & KouhiTaisyo(0) & "," & KouhiTaisyo(1) & "," & KouhiTaisyo(2) & "," & KouhiTaisyo(3) & "," & RezeptInfo(RezeptNOCnt, 42) & "," & RezeptInfo(RezeptNOCnt, 43))
+                                        End If
                                         FilterLISTBAT_Item_Count = FilterLISTBAT_Item_Count + 1
                                         SihariCnt = SihariCnt + 1
                                     End If
