@@ -243,8 +243,9 @@ Partial Public Class Form_Main
         End If
 
         '集計フォーム表示
-        Dim InForm As New Form_Syukei
-        Call InForm.ShowDialog()
+        Using InForm As New Form_Syukei
+            Call InForm.ShowDialog()
+        End Using
 
     End Sub
 
