@@ -52,7 +52,7 @@ Partial Public Class Form_Main
                 buf = LineInput(fnum)
                 If InStr(buf, "=") >= 1 Then
                     Prefix = LCase(Trim(Microsoft.VisualBasic.Left(buf, InStr(buf, "=") - 1)))
-                    Value = Trim(Microsoft.VisualBasic.Right(buf, Len(buf) - InStr(buf, "=") - 1))
+                    Value = Trim(Microsoft.VisualBasic.Right(buf, Len(buf) - InStr(buf, "=")))
                     If Prefix = "master" Then
                         MasterSCnt = MasterSCnt + 1
                     End If
@@ -79,7 +79,7 @@ Partial Public Class Form_Main
 
                 If InStr(buf, "=") >= 1 Then
                     Prefix = LCase(Trim(Microsoft.VisualBasic.Left(buf, InStr(buf, "=") - 1)))
-                    Value = Trim(Microsoft.VisualBasic.Right(buf, Len(buf) - InStr(buf, "=") - 1))
+                    Value = Trim(Microsoft.VisualBasic.Right(buf, Len(buf) - InStr(buf, "=")))
 
                     Select Case Prefix
                         Case "sharedfilterfolder"
