@@ -87,7 +87,7 @@ Partial Public Class Form_Main
         'DPC保険用
         lblDPCBunruiBango.Text = ""
         lblDPCSindangunBunrui.Text = ""
-        lblDPCNyuin.Text = "今回退院年月日　   年   月   日"
+        lblDPCNyuin.Text = "今回入院年月日　   年   月   日"
         lblDPCTaiin.Text = "今回退院年月日　   年   月   日"
         lblDPCTenki.Text = ""
         lblDPCSyobyoName.Text = ""
