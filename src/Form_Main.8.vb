@@ -459,8 +459,8 @@ Partial Public Class Form_Main
         'N970B2     1   入院時食事療養費（注２）．基準（生）の場合．・２
         lblN970B2.Text = SpaceStr(N970B2Yen, 5, 0) & " 円× " & SpaceStr(N970B2Kai, 3, 0) & " 回"
 
-        ' The living-standard label follows the same rule and is keyed on the B1 count. FOOD_D has
-        ' no case of its own in this Select, so it shows 基準(生)不明.
+        ' The living-standard label follows the same rule and is keyed on the B1 count. FOOD_D
+        ' shows 基準(生)Ⅳ.
         If N970B1Kai <> Nothing Then
             Select Case N970SKijyun
                 Case RekiKijyun.FOOD_K
@@ -471,6 +471,8 @@ Partial Public Class Form_Main
                     lblNSeikatuKijyun.Text = "基準(生)Ⅱ"
                 Case RekiKijyun.FOOD_C
                     lblNSeikatuKijyun.Text = "基準(生)Ⅲ"
+                Case RekiKijyun.FOOD_D
+                    lblNSeikatuKijyun.Text = "基準(生)Ⅳ"
                 Case Else
                     lblNSeikatuKijyun.Text = "基準(生)不明"
             End Select
