@@ -448,6 +448,7 @@ Public Class Form_MasterSetup
                 FileCheck = sary(1)                                                     'S,Y,T,C,B,Z,Kのいずれかが帰る
             End If
         Catch ex As Exception
+            FileClose(fn)
             MsgBox("Error:" + ex.Message + vbCrLf + "選択されたファイルのチェック中にエラーが発生しました。",
                 vbCritical, "基本マスタファイル設定")
             FileCheck = ""
@@ -747,9 +748,9 @@ Public Class Form_MasterSetup
                 End If
             Next k
         Next i
-        ' Rows 0 to mx leave one spare row beyond the month count, and Form_MasterSetup_Load stops
+        ' One row per list item plus one spare row beyond them, and Form_MasterSetup_Load stops
         ' before it.
-        ReDim MasterFile(mx, 8)
+        ReDim MasterFile(lsvMasterFileList.Items.Count, 8)
         For i = 0 To lsvMasterFileList.Items.Count - 1
             Dim ary As String() = Split(lsvMasterFileList.Items(i).SubItems(0).Text, "/")
             ' From 2019/05 on, the prefix is "5" with the year less 2018; before that it is "4"
