@@ -980,7 +980,7 @@ Partial Class Form_RezeptFilter
         Me.txtTenEd.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txtTenEd.ImeMode = System.Windows.Forms.ImeMode.Off
         Me.txtTenEd.Location = New System.Drawing.Point(132, 16)
-        Me.txtTenEd.MaxLength = 7
+        Me.txtTenEd.MaxLength = 8
         Me.txtTenEd.Name = "txtTenEd"
         Me.txtTenEd.Size = New System.Drawing.Size(80, 23)
         Me.txtTenEd.TabIndex = 2
