@@ -126,10 +126,10 @@ Partial Public Class Form_RezeptSetup
                 My.Computer.FileSystem.DeleteFile(HozonPlace & "TMP_K_" & ZeroStr(CStr(Reispos + 1), 2, 0) & ".uke")
         Next Reispos
         For Reispos = 0 To 9
-            If My.Computer.FileSystem.FileExists(HozonPlace & "TMP_SD_" & ZeroStr(CStr(Reispos + 1), 2, 0) & ".dpc") Then _
-                My.Computer.FileSystem.DeleteFile(HozonPlace & "TMP_SD_" & ZeroStr(CStr(Reispos + 1), 2, 0) & ".dpc")
-            If My.Computer.FileSystem.FileExists(HozonPlace & "TMP_KD_" & ZeroStr(CStr(Reispos + 1), 2, 0) & ".dpc") Then _
-                My.Computer.FileSystem.DeleteFile(HozonPlace & "TMP_KD_" & ZeroStr(CStr(Reispos + 1), 2, 0) & ".dpc")
+            If My.Computer.FileSystem.FileExists(HozonPlace & "TMP_DS_" & ZeroStr(CStr(Reispos + 1), 2, 0) & ".dpc") Then _
+                My.Computer.FileSystem.DeleteFile(HozonPlace & "TMP_DS_" & ZeroStr(CStr(Reispos + 1), 2, 0) & ".dpc")
+            If My.Computer.FileSystem.FileExists(HozonPlace & "TMP_DK_" & ZeroStr(CStr(Reispos + 1), 2, 0) & ".dpc") Then _
+                My.Computer.FileSystem.DeleteFile(HozonPlace & "TMP_DK_" & ZeroStr(CStr(Reispos + 1), 2, 0) & ".dpc")
         Next Reispos
         '登録済ファイルの年月・区分のチェック用フラグ
         Dim FlgOk As Boolean = True
