@@ -140,15 +140,15 @@ Partial Public Class Form_SpecialSetup
                                 Exit Do
                             End If
 
-                            ' Moving the For counter forward here means the joined lines are not
-                            ' read again as rows of their own.
-                            n1 += 1
-                            Code &= "　" & Input(n1)
-
                             '　文末まできてもペア解除されない場合
                             If n1 >= UBound(Input, 1) Then
                                 Exit Do
                             End If
+
+                            ' Moving the For counter forward here means the joined lines are not
+                            ' read again as rows of their own.
+                            n1 += 1
+                            Code &= "　" & Input(n1)
                         Loop
                         '　改行を　（全角スペース）に変換する
                         Code = Replace(Code, vbLf, "　")
