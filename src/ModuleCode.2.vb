@@ -49,6 +49,7 @@ Partial Module ModuleCode
 
         ' Column bound 17 allows at most 18 fields per line. A line with more fields throws
         ' IndexOutOfRangeException. The extra row past the last line stays Nothing.
+        Dim OldDataA As String(,) = MstDPCDataA
         ReDim MstDPCDataA(UBound(MstResult) + 1, 17)
 
         '取り込まれた分だけループ
@@ -76,8 +77,9 @@ Partial Module ModuleCode
             Else
                 MsgBox("DPCマスタファイル" & MasterFile & "が見つかりませんでした。" & vbNewLine & "ダウンロードしたファイル：DPC" & DPCMaster & "B.csv を " & ProcPath & " へコピーしてください。", vbCritical, "DPCマスタ読み込み")
             End If
-            ' At this point MstDPCDataA already holds the new A file while UseDPCMaster keeps its
-            ' previous value.
+            ' MstDPCDataA is set back to its previous contents, so it stays in step with
+            ' MstDPCDataB and UseDPCMaster.
+            MstDPCDataA = OldDataA
             Exit Sub
         End If
 
