@@ -121,6 +121,7 @@ Module ModuleTools
             End Select
 
         Catch ex As Exception
+            FileClose(FreeFileNo)
             ' An empty file, a header with one field, or a non-numeric dpc field all end here: the
             ' user sees a message and the function returns "".
             MsgBox("Error:" & ex.Message & vbCrLf _
