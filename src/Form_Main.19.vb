@@ -333,7 +333,7 @@ Partial Public Class Form_Main
 
                     If (InStr(lsvTekiyo.Items(lsvTekiyo.Items.Count - 1).SubItems(5).Text, "？") >= 1) And CheckCode = 1 Then
                         lsvTekiyo.Items(lsvTekiyo.Items.Count - 1).BackColor = Color.Pink
-                        ErrMsgOut("コード誤り", "診療ｺﾒﾝﾄ", SyukeiCode, ZeroStr(SyukeiCodeNo, 2, 0), "マスタにない(" + ListArr(3) + ")")
+                        ErrMsgOut("コード誤り", "診療ｺﾒﾝﾄ", SyukeiCode, ZeroStr(SyukeiCodeNo, 2, 0), "マスタにない(" + ListArr(7) + ")")
                     End If
                 End If
 
@@ -349,7 +349,7 @@ Partial Public Class Form_Main
 
                     If (InStr(lsvTekiyo.Items(lsvTekiyo.Items.Count - 1).SubItems(5).Text, "？") >= 1) And CheckCode = 1 Then
                         lsvTekiyo.Items(lsvTekiyo.Items.Count - 1).BackColor = Color.Pink
-                        ErrMsgOut("コード誤り", "診療ｺﾒﾝﾄ", SyukeiCode, ZeroStr(SyukeiCodeNo, 2, 0), "マスタにない(" + ListArr(3) + ")")
+                        ErrMsgOut("コード誤り", "診療ｺﾒﾝﾄ", SyukeiCode, ZeroStr(SyukeiCodeNo, 2, 0), "マスタにない(" + ListArr(9) + ")")
                     End If
                 End If
 
@@ -365,7 +365,7 @@ Partial Public Class Form_Main
 
                     If (InStr(lsvTekiyo.Items(lsvTekiyo.Items.Count - 1).SubItems(5).Text, "？") >= 1) And CheckCode = 1 Then
                         lsvTekiyo.Items(lsvTekiyo.Items.Count - 1).BackColor = Color.Pink
-                        ErrMsgOut("コード誤り", "診療ｺﾒﾝﾄ", SyukeiCode, ZeroStr(SyukeiCodeNo, 2, 0), "マスタにない(" + ListArr(3) + ")")
+                        ErrMsgOut("コード誤り", "診療ｺﾒﾝﾄ", SyukeiCode, ZeroStr(SyukeiCodeNo, 2, 0), "マスタにない(" + ListArr(11) + ")")
                     End If
                 End If
             End If

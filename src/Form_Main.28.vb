@@ -504,7 +504,7 @@ Partial Public Class Form_Main
                     End If
                     If InStr(lsvTekiyo.Items(lsvTekiyo.Items.Count - 1).SubItems(5).Text, "？") >= 1 And CheckCode = 1 Then
                         lsvTekiyo.Items(lsvTekiyo.Items.Count - 1).BackColor = System.Drawing.Color.Pink
-                        ErrMsgOut("コード誤り", "材料ｺﾒﾝﾄ", SyukeiCode, ZeroStr(CStr(SyukeiCodeNo), 2), "マスタにない(" & StrDiv(3) & ")")
+                        ErrMsgOut("コード誤り", "材料ｺﾒﾝﾄ", SyukeiCode, ZeroStr(CStr(SyukeiCodeNo), 2), "マスタにない(" & StrDiv(11) & ")")
                     End If
                 End If
                 If StrDiv(13) <> "" Then
@@ -516,7 +516,7 @@ Partial Public Class Form_Main
                     End If
                     If InStr(lsvTekiyo.Items(lsvTekiyo.Items.Count - 1).SubItems(5).Text, "？") >= 1 And CheckCode = 1 Then
                         lsvTekiyo.Items(lsvTekiyo.Items.Count - 1).BackColor = System.Drawing.Color.Pink
-                        ErrMsgOut("コード誤り", "材料ｺﾒﾝﾄ", SyukeiCode, ZeroStr(CStr(SyukeiCodeNo), 2), "マスタにない(" & StrDiv(3) & ")")
+                        ErrMsgOut("コード誤り", "材料ｺﾒﾝﾄ", SyukeiCode, ZeroStr(CStr(SyukeiCodeNo), 2), "マスタにない(" & StrDiv(13) & ")")
                     End If
                 End If
                 If StrDiv(15) <> "" Then
@@ -528,7 +528,7 @@ Partial Public Class Form_Main
                     End If
                     If InStr(lsvTekiyo.Items(lsvTekiyo.Items.Count - 1).SubItems(5).Text, "？") >= 1 And CheckCode = 1 Then
                         lsvTekiyo.Items(lsvTekiyo.Items.Count - 1).BackColor = System.Drawing.Color.Pink
-                        ErrMsgOut("コード誤り", "材料ｺﾒﾝﾄ", SyukeiCode, ZeroStr(CStr(SyukeiCodeNo), 2), "マスタにない(" & StrDiv(3) & ")")
+                        ErrMsgOut("コード誤り", "材料ｺﾒﾝﾄ", SyukeiCode, ZeroStr(CStr(SyukeiCodeNo), 2), "マスタにない(" & StrDiv(15) & ")")
                     End If
                 End If
             End If
