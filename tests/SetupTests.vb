@@ -40,6 +40,21 @@ Public Class SetupTests
             CallPrivate(f, "btnMasterFileRegist_Click", f, EventArgs.Empty)
             CallPrivate(f, "btnClose_Click", f, EventArgs.Empty)
         End Using
+        ' A month two months later with only its S file: the form opens again after it with both.
+        Using f As New Form_MasterSetup()
+            f.Show()
+            CallPrivate(f, "Form_MasterSetup_DragDrop", f, New DragEventArgs(New DataObject(DataFormats.FileDrop, {Path.Combine(src, "202606_S.csv")}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+            f.nudYear.Value = 2026
+            f.nudMonth.Value = 8
+            CallPrivate(f, "btnMasterFileRegist_Click", f, EventArgs.Empty)
+            CallPrivate(f, "btnClose_Click", f, EventArgs.Empty)
+        End Using
+        Using f As New Form_MasterSetup()
+            f.Show()
+            Dim months = f.lsvMasterFileList.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text)
+            Assert.Contains("2026/06", months)
+            Assert.Contains("2026/08", months)
+        End Using
 
         Dim stored() As String = File.ReadAllLines(Path.Combine(store, "202606_S.csv"))
         Assert.Equal(sRows.Length, stored.Length)
@@ -92,6 +107,14 @@ Public Class SetupTests
             Assert.Equal(net & "\", ModuleMain.MasterFolder)
             CallPrivate(main, "WriteSetupUser")
             Assert.Contains("NetworkFolder = " & net & "\", File.ReadAllText(userIni))
+            ' Edited by hand without spaces around "=", the values are read whole.
+            File.WriteAllLines(Path.Combine(net, "Setup.ini"), {"MasterFolder=" & net & "\", "MasterUseType=1",
+                "Master=50806,202606_S.csv,202606_Y.csv,202606_T.csv,202606_C.csv,202606_B.txt,202606_Z.txt,202606_K.csv"})
+            ModuleMain.MasterUseType = 2
+            CallPrivate(main, "ReadSetup")
+            Assert.Equal("50806", ModuleMain.MasterFile(0, 0))
+            Assert.Equal(net & "\", ModuleMain.MasterFolder)
+            Assert.Equal(1, ModuleMain.MasterUseType)
 
             Using f As New Form_NetworkSetup()
                 f.Show()
