@@ -96,6 +96,12 @@ Public Class MemoTests
 
         Assert.Equal("メモリストを読み込みました。", texts.Single())
         Assert.Equal(saved, Memos())
+        ' Opened over a memo that the file does not hold, that memo is discarded as asked.
+        RezeptDispTests.JumpTo(main, 3)
+        main.txtMemo.Text = "後で確認"
+        RezeptDispTests.JumpTo(main, 1)
+        Answering(Sub() CallPrivate(main, "mnuFileMemoOpen_Click", main, EventArgs.Empty), MsgBoxResult.Yes, csv, MsgBoxResult.Ok)
+        Assert.Equal(saved, Memos())
     End Sub
 
     <Fact>

@@ -75,7 +75,7 @@ Public Class RezeptDispTests
     End Sub
 
     <Fact>
-    Public Sub NotAClaimFileIsRefusedAndAClaimFileOpensAfterIt()
+    Public Sub NotAClaimOrCodingFileIsRefusedAndAClaimFileOpensAfterIt()
         Dim main As Form_Main = OpenStubs("kokuho.uke")
         Dim bad As String = Path.Combine(Path.GetTempPath(), "bad.uke")
         File.Copy(Path.Combine(Dir, "DPC2026B.csv"), bad, True)
@@ -85,6 +85,13 @@ Public Class RezeptDispTests
         Answering(open, Path.Combine(Dir, "rezept", "shaho.uke"))
         Assert.Equal(3, ModuleMain.RezeptMax)
         Assert.Equal("山田　太郎", main.lblName.Text)
+        ' A coding file that is not one stops the read before its claim file.
+        Dim badDpc As String = Path.Combine(Path.GetTempPath(), "bad.dpc")
+        File.Copy(Path.Combine(Dir, "DPC2026B.csv"), badDpc, True)
+        Dim both As String = """" & badDpc & """ """ & Path.Combine(Dir, "rezept", "kokuho.uke") & """"
+        Assert.Contains("は正しいDPCコーディングファイルではありません。", Answering(open, both, MsgBoxResult.Ok).Single())
+        Assert.Equal(3, ModuleMain.RezeptMax)
+        Assert.Equal("", main.stsStatusStr.Text)
     End Sub
 
     <Fact>
