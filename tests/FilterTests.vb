@@ -204,6 +204,21 @@ Public Class FilterTests
     End Sub
 
     <Fact>
+    Public Sub CommentWordFindsTheCommentOnAProcedureLine()
+        ' The first 再診料 of the first 山田 claim carries the comment 起算日確認済 (820000001).
+        Dim rezept As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "rezept")
+        Dim text As String = File.ReadAllText(Path.Combine(rezept, "shaho.uke"))
+        Dim at As Integer = text.IndexOf("SI,12,1,112007410,,75,1,,")
+        File.WriteAllText(Path.Combine(rezept, "comment.uke"), text.Substring(0, at) & "SI,12,1,112007410,,75,1,820000001," & text.Substring(at + 25))
+        Dim main As Form_Main = RezeptDispTests.OpenStubs("comment.uke")
+        Dim fst As String = Path.Combine(Path.GetTempPath(), "rule.fst")
+        File.WriteAllLines(fst, {"FilterContents1 = ｺﾒﾝﾄ,,,起算日,,,,,,"})
+        CallPrivate(main, "FilterFileRead", fst)
+        CallPrivate(main, "FilterSetRun")
+        Assert.Equal("0", Shown())
+    End Sub
+
+    <Fact>
     Public Sub QuantityCountAndTotalCompareAsChosen()
         ' カルボシステイン: 山田 3 錠 x 7 (total 21), 高橋 2 錠 x 5 (total 10).
         Assert.Equal("0", RunFilter("FilterContents1 = 医薬,620004110,,,,,3,,,以上"))
