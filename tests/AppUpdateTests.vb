@@ -1,7 +1,7 @@
 Imports ERezept2
 
 ''' <summary>
-''' J3 self-update: the start's AppUpdate against a network folder.
+''' The self-update: the start's AppUpdate against a network folder.
 ''' </summary>
 Public Class AppUpdateTests
 

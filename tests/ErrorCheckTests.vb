@@ -1,7 +1,7 @@
 Imports ERezept2
 
 ''' <summary>
-''' J9 error-check settings and the checks run on display, J30 error list, J33 outside checking
+''' Error-check settings and the checks run on display, the error list, outside checking
 ''' results, on the stubs' claims (rezept/errorcheck.uke: claim 1 検査 一郎, claim 2 検査 二郎).
 ''' </summary>
 Public Class ErrorCheckTests

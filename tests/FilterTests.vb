@@ -1,7 +1,7 @@
 Imports ERezept2
 
 ''' <summary>
-''' J25 to J28: the filter dialog (Form_RezeptFilter), filter files (.fst) and the filter run.
+''' The filter dialog (Form_RezeptFilter), filter files (.fst) and the filter run.
 ''' </summary>
 Public Class FilterTests
 

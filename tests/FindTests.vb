@@ -1,8 +1,8 @@
 Imports ERezept2
 
 ''' <summary>
-''' J22 find by chart number / birth date and the same patient's claims (Form_RezeptFind, shown
-''' without ShowDialog) and J24 master code finder (Form_CodeFinder).
+''' Find by chart number / birth date and the same patient's claims (Form_RezeptFind, shown
+''' without ShowDialog) and the master code finder (Form_CodeFinder).
 ''' </summary>
 Public Class FindTests
 

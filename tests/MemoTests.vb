@@ -1,7 +1,7 @@
 Imports ERezept2
 
 ''' <summary>
-''' J29 memos, J31 claim list, J32 State.csv, J34 checked markers and J36 clipboard copies on the
+''' Memos, the claim list, State.csv, checked markers and clipboard copies on the
 ''' stubs' claims. The memo list, claim list and State.csv menus open a file dialog or a MsgBox on
 ''' every path; Answering gives them the answers a user would.
 ''' </summary>

@@ -1,7 +1,7 @@
 Imports ERezept2
 
 ''' <summary>
-''' J34 unchecked list and J35 hard copy: the print pages are drawn to a bitmap larger than the page,
+''' The unchecked list and the hard copy: the print pages are drawn to a bitmap larger than the page,
 ''' so nothing may land outside the page bounds the printer gives.
 ''' </summary>
 Public Class PrintTests

@@ -1,7 +1,7 @@
 Imports ERezept2
 
 ''' <summary>
-''' J10 and J12 to J17 and J20 on the stubs' claim files: the claims are read the way File > open
+''' Reading and showing the stubs' claim files: the claims are read the way File > open
 ''' reads them, with the stubs' masters registered for 2026/06 as Tools > master setup leaves them.
 ''' </summary>
 Public Class RezeptDispTests

@@ -1,7 +1,7 @@
 Imports ERezept2
 
 ''' <summary>
-''' J6 claim-file setup (Form_RezeptSetup) and J11 open from the list (Form_RezeptSelect), on the
+''' Claim-file setup (Form_RezeptSetup) and open from the list (Form_RezeptSelect), on the
 ''' stubs' claim files in rezept/ beside the test output.
 ''' </summary>
 Public Class RezeptFileTests

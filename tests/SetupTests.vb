@@ -1,7 +1,7 @@
 Imports ERezept2
 
 ''' <summary>
-''' J5 Tools > master file setup and J4 Tools > network folder, through the forms' own routines and
+''' Tools > master file setup and Tools > network folder, through the forms' own routines and
 ''' the main form's settings readers and writers that Form_Main runs after them.
 ''' </summary>
 Public Class SetupTests

@@ -1,7 +1,7 @@
 Imports ERezept2
 
 ''' <summary>
-''' J7 special setup (Form_SpecialSetup) and J8 the admin gate of Form1_Load (Admin.key, user id).
+''' Special setup (Form_SpecialSetup) and the admin gate of Form1_Load (Admin.key, user id).
 ''' </summary>
 Public Class SpecialSetupTests
 

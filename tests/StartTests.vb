@@ -1,7 +1,7 @@
 Imports ERezept2
 
 ''' <summary>
-''' J1 start and J2 exit, on the default instance that My.Application shows as its main form.
+''' Start and exit, on the default instance that My.Application shows as its main form.
 ''' </summary>
 Public Class StartTests
 

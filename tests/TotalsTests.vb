@@ -1,7 +1,7 @@
 Imports ERezept2
 
 ''' <summary>
-''' J18 daily totals / symptom notes viewer and J19 totals (Form_SyokiNikkei, Form_Syukei).
+''' Daily totals / symptom notes viewer and totals (Form_SyokiNikkei, Form_Syukei).
 ''' The menu opens both modal; here they are shown (or loaded) without ShowDialog.
 ''' </summary>
 Public Class TotalsTests
