@@ -705,8 +705,6 @@ Public Class Form_MasterSetup
         End If
         ' The list sorts descending on the key text, so Items(0) is the newest month and the last
         ' item the oldest. Mid positions 1 to 4 and 6 to 7 rely on that key layout.
-        Dim y0 As Integer = CInt(Mid(lsvMasterFileList.Items(0).SubItems(0).Text, 1, 4))
-        Dim m0 As Integer = CInt(Mid(lsvMasterFileList.Items(0).SubItems(0).Text, 6, 2))
         Dim y1 As Integer = CInt(Mid(lsvMasterFileList.Items(lsvMasterFileList.Items.Count - 1).SubItems(0).Text, 1, 4))
         Dim m1 As Integer = CInt(Mid(lsvMasterFileList.Items(lsvMasterFileList.Items.Count - 1).SubItems(0).Text, 6, 2))
         ' The oldest month has nothing earlier to inherit from, so S, Y, T, C, B and Z must all be
@@ -721,16 +719,6 @@ Public Class Form_MasterSetup
                     vbExclamation, "基本マスタファイル設定")
             Exit Sub
         End If
-        ' This is the month span counting both ends; both branches equal (y0 - y1) * 12 + m0 - m1,
-        ' plus 1. From 2024/11 to 2025/02 it is 12 - 11 + 2 + 1 = 4.
-        Dim mx As Integer = (y0 - y1) * 12
-        If m0 >= m1 Then
-            mx += m0 - m1
-        Else
-            mx -= m1
-            mx += m0
-        End If
-        mx += 1
         MasterFolder = lblMasterFolder.Text
         If rdiMasterUseMatch.Checked = True Then
             MasterUseType = 1
