@@ -128,17 +128,6 @@ Partial Public Class Form_Main
                         End If
                     End If
                 End If
-                '   内容の条件の指定
-                If btnJyuran.Checked Then
-                ElseIf (ModuleMain.SpecialCheckLabel = 1) Then
-                    If ModuleMain.RezeptInfo(ModuleMain.PRec, 29) = "1" Then
-                        ExitFG = True
-                    End If
-                Else
-                    If ModuleMain.RezeptInfo(ModuleMain.PRec, 29) = "0" Then
-                        ExitFG = True
-                    End If
-                End If
             End If
             If (ExitFG = True) Then
 
