@@ -38,32 +38,32 @@ Partial Public Class Form_Main
             End If
         End If
 
+        ' Blank points or count are zero for the totals and for both calculations.
+        If Tensu = "" Then
+            Tensu = "0"
+        End If
+        If Kaisu = "" Then
+            Kaisu = "0"
+        End If
+
         '振替チェック
         Select Case Sinku
             ' Sinku 97 is left out of the per-payer totals but still goes on to calculation.
             Case "97"
             Case Else
                 ' Adds points times count to each flagged payer, for example 120 points times 3
-                ' gives 360. Blank points or count add nothing.
-                If CheckTensuFlag(0) = True And Tensu <> "" And Kaisu <> "" Then CheckTensu(0) += CInt(Tensu) * CInt(Kaisu)
-                If CheckTensuFlag(1) = True And Tensu <> "" And Kaisu <> "" Then CheckTensu(1) += CInt(Tensu) * CInt(Kaisu)
-                If CheckTensuFlag(2) = True And Tensu <> "" And Kaisu <> "" Then CheckTensu(2) += CInt(Tensu) * CInt(Kaisu)
-                If CheckTensuFlag(3) = True And Tensu <> "" And Kaisu <> "" Then CheckTensu(3) += CInt(Tensu) * CInt(Kaisu)
-                If CheckTensuFlag(4) = True And Tensu <> "" And Kaisu <> "" Then CheckTensu(4) += CInt(Tensu) * CInt(Kaisu)
+                ' gives 360. Blank points add nothing.
+                If CheckTensuFlag(0) = True And Tensu <> "" Then CheckTensu(0) += CInt(Tensu) * CInt(Kaisu)
+                If CheckTensuFlag(1) = True And Tensu <> "" Then CheckTensu(1) += CInt(Tensu) * CInt(Kaisu)
+                If CheckTensuFlag(2) = True And Tensu <> "" Then CheckTensu(2) += CInt(Tensu) * CInt(Kaisu)
+                If CheckTensuFlag(3) = True And Tensu <> "" Then CheckTensu(3) += CInt(Tensu) * CInt(Kaisu)
+                If CheckTensuFlag(4) = True And Tensu <> "" Then CheckTensu(4) += CInt(Tensu) * CInt(Kaisu)
         End Select
 
         'データの追加
         If RezeptInfo(DispRezeptNo - 1, 1) = "9" Then '電カルはテーブルに追加
-            ' This path returns before the defaults below, so blank points or count become zero
-            ' here.
-            TGCalc(SType, MstRec, CInt(Sinku), HutanKubun, SuuRyo, If(Tensu = "", 0, CInt(Tensu)), If(Kaisu = "", 0, CInt(Kaisu)))
+            TGCalc(SType, MstRec, CInt(Sinku), HutanKubun, SuuRyo, CInt(Tensu), CInt(Kaisu))
             Exit Sub
-        End If
-        If Tensu = "" Then
-            Tensu = "0"
-        End If
-        If Kaisu = "" Then
-            Kaisu = "0"
         End If
         TNCalc(SType, MstRec, CInt(Sinku), HutanKubun, SuuRyo, CInt(Tensu), CInt(Kaisu))
     End Sub
