@@ -146,7 +146,10 @@ Public Class FilterTests
 
     ''' <summary>A .fst of the given lines, read by FilterFileRead and run by FilterSetRun on the stub claims.</summary>
     Private Function RunFilter(ByVal ParamArray lines() As String) As String
-        Dim main As Form_Main = RezeptDispTests.OpenStubs("shaho.uke", "kokuho.uke")
+        Return RunFilterOn(RezeptDispTests.OpenStubs("shaho.uke", "kokuho.uke"), lines)
+    End Function
+
+    Private Function RunFilterOn(main As Form_Main, lines() As String) As String
         Dim fst As String = Path.Combine(Path.GetTempPath(), "rule.fst")
         File.WriteAllLines(fst, lines)
         CallPrivate(main, "FilterFileRead", fst)
@@ -208,14 +211,10 @@ Public Class FilterTests
         ' The first 再診料 of the first 山田 claim carries the comment 起算日確認済 (820000001).
         Dim rezept As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "rezept")
         Dim text As String = File.ReadAllText(Path.Combine(rezept, "shaho.uke"))
-        Dim at As Integer = text.IndexOf("SI,12,1,112007410,,75,1,,")
-        File.WriteAllText(Path.Combine(rezept, "comment.uke"), text.Substring(0, at) & "SI,12,1,112007410,,75,1,820000001," & text.Substring(at + 25))
-        Dim main As Form_Main = RezeptDispTests.OpenStubs("comment.uke")
-        Dim fst As String = Path.Combine(Path.GetTempPath(), "rule.fst")
-        File.WriteAllLines(fst, {"FilterContents1 = ｺﾒﾝﾄ,,,起算日,,,,,,"})
-        CallPrivate(main, "FilterFileRead", fst)
-        CallPrivate(main, "FilterSetRun")
-        Assert.Equal("0", Shown())
+        Dim plain As String = "SI,12,1,112007410,,75,1,,"
+        Dim at As Integer = text.IndexOf(plain)
+        File.WriteAllText(Path.Combine(rezept, "comment.uke"), text.Substring(0, at) & "SI,12,1,112007410,,75,1,820000001," & text.Substring(at + plain.Length))
+        Assert.Equal("0", RunFilterOn(RezeptDispTests.OpenStubs("comment.uke"), {"FilterContents1 = ｺﾒﾝﾄ,,,起算日,,,,,,"}))
     End Sub
 
     <Fact>
