@@ -415,7 +415,7 @@ Partial Public Class Form_Main
             End If
         Else
             If mnuViewHoubetu.Checked = False Then
-                If FlgLt = True Then
+                If FlgLt = True And BLFlg = False Then
                     For liu3 As Integer = 0 To 9
                         If dLts(liu3) <> "" Then
                             Dim lslis99 As New ListViewItem
@@ -446,7 +446,7 @@ Partial Public Class Form_Main
                 FlgPrint = True
             Else
                 If HoubetuDispCheck(CInt(SyukeiCode)) = True Then
-                    If FlgLt = True Then
+                    If FlgLt = True And BLFlg = False Then
                         For liu3 As Integer = 0 To 9
                             If dLts(liu3) <> "" Then
                                 Dim lslis99 As New ListViewItem

@@ -131,6 +131,16 @@ Public Class RezeptDispTests
         Assert.Contains(Rows(main.lsvTekiyo), Function(r) r.Contains("|190600110|病棟（一般病棟）|"))
         ' SJ / NI rows enable the daily totals button.
         Assert.True(main.btnSyokiNikkei.Enabled)
+        ' With product text on the material, section 33's 3 lines still list their days once each,
+        ' with or without the law-category bar.
+        Dim text As String = File.ReadAllText(Path.Combine(Dir, "rezept", "shaho.uke"))
+        File.WriteAllText(Path.Combine(Dir, "rezept", "material.uke"), text.Replace("TO,33,2,710020000,1,6,3,,,,,", "TO,33,2,710020000,1,6,3,,,,ＳＰＯ２センサー,"))
+        main = OpenStubs("material.uke")
+        JumpTo(main, 2)
+        Assert.Equal(3, Rows(main.lsvTekiyo).Where(Function(r) r.Contains(" 1( 1)・ 2( 1)・ 3( 1)日")).Count())
+        CallPrivate(main, "mnuViewHoubetu_Click", main, EventArgs.Empty)
+        Assert.Equal(3, Rows(main.lsvTekiyo).Where(Function(r) r.Contains(" 1( 1)・ 2( 1)・ 3( 1)日")).Count())
+        CallPrivate(main, "mnuViewHoubetu_Click", main, EventArgs.Empty)
     End Sub
 
     <Fact>
