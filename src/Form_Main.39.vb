@@ -703,8 +703,7 @@ Partial Public Class Form_Main
                         If RezeptInfo(CInt(TmpXmlCodeNodeRecData), 4) <> "0" Then
                             For k2 = StRecNo To EdRecNo
                                 XMLCodeNodeRecNum(XCNRDataSetCnt) = k2
-                                ' Stored one-based, hence the - 1 when it indexes RezeptInfo at
-                                ' 1909.
+                                ' Stored one-based, hence the - 1 wherever it indexes RezeptInfo.
                                 XMLCodeNodeRecXMLNum(XCNRDataSetCnt) = CStr(CInt(TmpXmlCodeNodeRecData) + 1)
                                 XCNRDataSetCnt += 1
                             Next
@@ -1887,7 +1886,7 @@ Partial Public Class Form_Main
                                                 'データがある場合
                                                 If FilterData(k, 5) <> "" Then
                                                     'フィルタ回数と実データ回数とあっているか
-                                                    If CInt(FilterData(k, 12)) > CInt(ModuleMain.RezeptInfo(CInt(XMLCodeNodeRecXMLNum(j)), 27)) Then
+                                                    If CInt(FilterData(k, 12)) > CInt(ModuleMain.RezeptInfo(CInt(XMLCodeNodeRecXMLNum(j)) - 1, 27)) Then
                                                         'フィルタ点数判定と結果初期化
                                                         If FilterJoken(sytyokSelect) = 0 Then
                                                             flgTen = True

@@ -231,6 +231,8 @@ Public Class FilterTests
         ' 初診料 is only in the first of 山田's two claims.
         Assert.Equal("0", RunFilter("FilterTanni = 0", "FilterContents1 = 診療,111000110,,,,,,,,"))
         Assert.Equal("0,2", RunFilter("FilterTanni = 1", "FilterContents1 = 診療,111000110,,,,,,,,"))
+        ' Count over the claim's days: カルボシステイン 7 times in 山田's 2 days, 5 times in 高橋's 1 day.
+        Assert.Equal("0,2,4", RunFilter("FilterTanni = 1", "FilterContents1 = 医薬,620004110,,,,○,,,,"))
     End Sub
 
 End Class
