@@ -353,9 +353,7 @@ Public Class Form_RezeptSelect
 
             ' 元号年,年月の設定： YearPath MonthPath
             If Month2 = 1 Then
-                Month2 = 12
-                Month = Month - 1
-                YearPath = CStr(Year) & ZeroStr(Month, 2) & ZeroStr(Month2, 2)
+                YearPath = CStr(Year) & ZeroStr(Month - 1, 2) & "12"
             Else
                 ' For code 50105 the previous month is set to 43104, not the 50104 the general
                 ' rule would give.

@@ -140,6 +140,18 @@ Public Class RezeptFileTests
         Assert.Equal(Dir & "billed/may.uke", read(read.Length - 1))
         Assert.DoesNotContain(Dir & "billed/april.uke", read)
         Assert.True(ModuleMain.JyuranFlag)
+        ' Checking January, one month back is December of the year before, not November too.
+        ModuleMain.TenkenRezeptS(0, 0) = "50901"
+        ModuleMain.SeikyuRezeptS(0, 0) = "50812" : ModuleMain.SeikyuRezeptS(0, 1) = "december.uke"
+        ModuleMain.SeikyuRezeptS(1, 0) = "50811" : ModuleMain.SeikyuRezeptS(1, 1) = "november.uke"
+        Using list As New Form_RezeptSelect()
+            list.Show()
+            list.lsvTenkenList.Items(0).Selected = True
+            list.btnTenkenRead.PerformClick()
+        End Using
+        read = Array.FindAll(ModuleMain.ReadRezeptPath, Function(p) p <> "")
+        Assert.Equal(Dir & "billed/december.uke", read(read.Length - 1))
+        Assert.DoesNotContain(Dir & "billed/november.uke", read)
     End Sub
 
 End Class
