@@ -137,9 +137,10 @@ Public Class RezeptDispTests
         File.WriteAllText(Path.Combine(Dir, "rezept", "material.uke"), text.Replace("TO,33,2,710020000,1,6,3,,,,,", "TO,33,2,710020000,1,6,3,,,,ＳＰＯ２センサー,"))
         main = OpenStubs("material.uke")
         JumpTo(main, 2)
-        Assert.Equal(3, Rows(main.lsvTekiyo).Where(Function(r) r.Contains(" 1( 1)・ 2( 1)・ 3( 1)日")).Count())
+        Dim dayRows As Func(Of Integer) = Function() Rows(main.lsvTekiyo).Where(Function(r) r.Contains(" 1( 1)・ 2( 1)・ 3( 1)日")).Count()
+        Assert.Equal(3, dayRows())
         CallPrivate(main, "mnuViewHoubetu_Click", main, EventArgs.Empty)
-        Assert.Equal(3, Rows(main.lsvTekiyo).Where(Function(r) r.Contains(" 1( 1)・ 2( 1)・ 3( 1)日")).Count())
+        Assert.Equal(3, dayRows())
         CallPrivate(main, "mnuViewHoubetu_Click", main, EventArgs.Empty)
     End Sub
 

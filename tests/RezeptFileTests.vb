@@ -104,20 +104,25 @@ Public Class RezeptFileTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub CheckMonthFromTheListReadsItsClaimAndCodingFiles()
-        MainForm()
-        OneCheckMonth()
-        ModuleMain.ReadRezeptFlag = False
+    ''' <summary>Opens the list's first checked month with 読み込み, as a user does; gives the paths to be read.</summary>
+    Private Shared Function ReadFirstCheckMonth() As String()
         Using list As New Form_RezeptSelect()
             list.Show()
             list.lsvTenkenList.Items(0).Selected = True
             list.btnTenkenRead.PerformClick()
         End Using
+        Return Array.FindAll(ModuleMain.ReadRezeptPath, Function(p) p <> "")
+    End Function
+
+    <Fact>
+    Public Sub CheckMonthFromTheListReadsItsClaimAndCodingFiles()
+        MainForm()
+        OneCheckMonth()
+        ModuleMain.ReadRezeptFlag = False
+        Dim read() As String = ReadFirstCheckMonth()
         Assert.True(ModuleMain.ReadRezeptFlag)
         Dim folder As String = ModuleMain.TenkenRezeptFolder
-        Assert.Equal({folder & "shaho.uke", folder & "kokuho.uke", folder & "kokuho.dpc"},
-                     Array.FindAll(ModuleMain.ReadRezeptPath, Function(p) p <> ""))
+        Assert.Equal({folder & "shaho.uke", folder & "kokuho.uke", folder & "kokuho.dpc"}, read)
         Assert.False(ModuleMain.JyuranFlag)
     End Sub
 
@@ -131,12 +136,7 @@ Public Class RezeptFileTests
         ModuleMain.SeikyuRezeptS(1, 0) = "50804" : ModuleMain.SeikyuRezeptS(1, 1) = "april.uke"
         ModuleMain.SeikyuRezeptFolder = Dir & "billed/"
         ModuleMain.JyuranKikan = 1
-        Using list As New Form_RezeptSelect()
-            list.Show()
-            list.lsvTenkenList.Items(0).Selected = True
-            list.btnTenkenRead.PerformClick()
-        End Using
-        Dim read() As String = Array.FindAll(ModuleMain.ReadRezeptPath, Function(p) p <> "")
+        Dim read() As String = ReadFirstCheckMonth()
         Assert.Equal(Dir & "billed/may.uke", read(read.Length - 1))
         Assert.DoesNotContain(Dir & "billed/april.uke", read)
         Assert.True(ModuleMain.JyuranFlag)
@@ -144,12 +144,7 @@ Public Class RezeptFileTests
         ModuleMain.TenkenRezeptS(0, 0) = "50901"
         ModuleMain.SeikyuRezeptS(0, 0) = "50812" : ModuleMain.SeikyuRezeptS(0, 1) = "december.uke"
         ModuleMain.SeikyuRezeptS(1, 0) = "50811" : ModuleMain.SeikyuRezeptS(1, 1) = "november.uke"
-        Using list As New Form_RezeptSelect()
-            list.Show()
-            list.lsvTenkenList.Items(0).Selected = True
-            list.btnTenkenRead.PerformClick()
-        End Using
-        read = Array.FindAll(ModuleMain.ReadRezeptPath, Function(p) p <> "")
+        read = ReadFirstCheckMonth()
         Assert.Equal(Dir & "billed/december.uke", read(read.Length - 1))
         Assert.DoesNotContain(Dir & "billed/november.uke", read)
     End Sub
